@@ -1,0 +1,2 @@
+Public Class BaseCls
+End Class
