@@ -22,6 +22,14 @@ Public Class Conn
 
         End Get
     End Property
+    ''' <summary>
+    ''' The same opened shared connection that i returns.
+    ''' </summary>
+    Public ReadOnly Property objConn() As OleDb.OleDbConnection
+        Get
+            Return i
+        End Get
+    End Property
 
     Function GetDataSet(ByVal strSQL As String) As DataSet
 

@@ -65,13 +65,13 @@ Public Class Mainfrm
                     .Tag = drL2.Item("ID")
                 End With
                 ' The icon is skipped when the column is DBNull, blank or names a missing file
-                ' under StartupPath\Icon. Image.FromFile keeps that file locked while the image is
-                ' alive.
+                ' under StartupPath\Icon. The image is read from the file's bytes, so the file
+                ' stays unlocked (and a backslashed path works under Mono's IO mapping).
                 If Not drL2.Item("icon") Is DBNull.Value Then
                     Dim icon As String
                     If CStr(drL2.Item("icon")).Trim.Length > 0 Then
                         icon = Application.StartupPath & "\Icon\" & drL2.Item("icon")
-                        If System.IO.File.Exists(icon) Then item.SmallImage = Image.FromFile(icon)
+                        If System.IO.File.Exists(icon) Then item.SmallImage = Image.FromStream(New IO.MemoryStream(IO.File.ReadAllBytes(icon)))
                     Else
                         icon = ""
                     End If

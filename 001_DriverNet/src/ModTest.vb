@@ -41,6 +41,8 @@ Module ModTest
 
     Public XiaZaiBanMaxIndex As Integer = 99
     Public TopNum As Integer = 100
+    '注册版本:学校自己的版本(Mainfrm 置 False)不读取硬盘机器码
+    Public PelviRio As Boolean = True
     Public CaiYin As Boolean = True
     Public rtValue As String = ""
 
@@ -125,7 +127,7 @@ Module ModTest
     Private Declare Function GetDriveType Lib "kernel32" Alias "GetDriveTypeA" (ByVal nDrive As String) As Long
     Public Sub UnZip(ByVal FileName As String)
         Dim str As String
-        str = System.Windows.Forms.Application.StartupPath & "\rar  x -y """ & FileName & """ """ & GetTmpPath() & """"""
+        str = System.Windows.Forms.Application.StartupPath & "\rar  x -y """ & FileName & """ """ & GetTmpPath() & "\"""
         ' Runs rar hidden and waits at most 5000 ms, then returns whether or not extraction
         ' finished.
         Shell(str, vbHide, True, 5000)

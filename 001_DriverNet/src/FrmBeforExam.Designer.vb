@@ -1,5 +1,5 @@
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
-Partial Class FrmVCD
+Partial Class FrmBeforExam
     Inherits System.Windows.Forms.Form
 
     'Form 重写 Dispose，以清理组件列表。
@@ -20,48 +20,25 @@ Partial Class FrmVCD
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
         Me.Panel1 = New System.Windows.Forms.Panel
-        Me.BtStop = New System.Windows.Forms.Button
-        Me.BtPause = New System.Windows.Forms.Button
         Me.Panel2 = New System.Windows.Forms.Panel
         Me.LabMemo = New System.Windows.Forms.Label
         Me.LabMain = New System.Windows.Forms.Label
-        Me.PanelPlayer = New System.Windows.Forms.Panel
+        Me.LabRule = New System.Windows.Forms.Label
+        Me.BtStart = New System.Windows.Forms.Button
         Me.Panel1.SuspendLayout()
         Me.SuspendLayout()
         '
         'Panel1
         '
         Me.Panel1.BackColor = System.Drawing.Color.White
-        Me.Panel1.Controls.Add(Me.BtStop)
-        Me.Panel1.Controls.Add(Me.BtPause)
         Me.Panel1.Controls.Add(Me.Panel2)
         Me.Panel1.Controls.Add(Me.LabMemo)
         Me.Panel1.Controls.Add(Me.LabMain)
         Me.Panel1.Dock = System.Windows.Forms.DockStyle.Top
         Me.Panel1.Location = New System.Drawing.Point(0, 0)
         Me.Panel1.Name = "Panel1"
-        Me.Panel1.Size = New System.Drawing.Size(802, 78)
-        Me.Panel1.TabIndex = 2
-        '
-        'BtStop
-        '
-        Me.BtStop.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.BtStop.Location = New System.Drawing.Point(715, 41)
-        Me.BtStop.Name = "BtStop"
-        Me.BtStop.Size = New System.Drawing.Size(75, 23)
-        Me.BtStop.TabIndex = 4
-        Me.BtStop.Text = "停止"
-        Me.BtStop.UseVisualStyleBackColor = True
-        '
-        'BtPause
-        '
-        Me.BtPause.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.BtPause.Location = New System.Drawing.Point(634, 41)
-        Me.BtPause.Name = "BtPause"
-        Me.BtPause.Size = New System.Drawing.Size(75, 23)
-        Me.BtPause.TabIndex = 4
-        Me.BtPause.Text = "播放"
-        Me.BtPause.UseVisualStyleBackColor = True
+        Me.Panel1.Size = New System.Drawing.Size(792, 78)
+        Me.Panel1.TabIndex = 0
         '
         'Panel2
         '
@@ -70,8 +47,8 @@ Partial Class FrmVCD
         Me.Panel2.BackColor = System.Drawing.Color.Black
         Me.Panel2.Location = New System.Drawing.Point(14, 70)
         Me.Panel2.Name = "Panel2"
-        Me.Panel2.Size = New System.Drawing.Size(776, 1)
-        Me.Panel2.TabIndex = 3
+        Me.Panel2.Size = New System.Drawing.Size(766, 1)
+        Me.Panel2.TabIndex = 2
         '
         'LabMemo
         '
@@ -79,9 +56,9 @@ Partial Class FrmVCD
                     Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.LabMemo.Location = New System.Drawing.Point(12, 46)
         Me.LabMemo.Name = "LabMemo"
-        Me.LabMemo.Size = New System.Drawing.Size(616, 18)
+        Me.LabMemo.Size = New System.Drawing.Size(766, 18)
         Me.LabMemo.TabIndex = 1
-        Me.LabMemo.Text = "视频教程"
+        Me.LabMemo.Text = "考试说明"
         '
         'LabMain
         '
@@ -91,26 +68,40 @@ Partial Class FrmVCD
         Me.LabMain.Name = "LabMain"
         Me.LabMain.Size = New System.Drawing.Size(110, 24)
         Me.LabMain.TabIndex = 0
-        Me.LabMain.Text = "视频教程"
+        Me.LabMain.Text = "模拟考试"
         '
-        'PanelPlayer
+        'LabRule
         '
-        Me.PanelPlayer.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.PanelPlayer.Location = New System.Drawing.Point(0, 78)
-        Me.PanelPlayer.Name = "PanelPlayer"
-        Me.PanelPlayer.Size = New System.Drawing.Size(802, 648)
-        Me.PanelPlayer.TabIndex = 4
+        Me.LabRule.Font = New System.Drawing.Font("宋体", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(134, Byte))
+        Me.LabRule.Location = New System.Drawing.Point(40, 110)
+        Me.LabRule.Name = "LabRule"
+        Me.LabRule.Size = New System.Drawing.Size(600, 150)
+        Me.LabRule.TabIndex = 1
+        Me.LabRule.Text = "考试规则:" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & _
+            "    1. 本次模拟考试共 100 道题。" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & _
+            "    2. 考试时间 45 分钟,时间到系统自动交卷。" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & _
+            "    3. 答对 90 道题及以上为合格。"
         '
-        'FrmVCD
+        'BtStart
+        '
+        Me.BtStart.Location = New System.Drawing.Point(44, 280)
+        Me.BtStart.Name = "BtStart"
+        Me.BtStart.Size = New System.Drawing.Size(120, 32)
+        Me.BtStart.TabIndex = 2
+        Me.BtStart.Text = "开始考试"
+        Me.BtStart.UseVisualStyleBackColor = True
+        '
+        'FrmBeforExam
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 12.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.BackColor = System.Drawing.Color.White
-        Me.ClientSize = New System.Drawing.Size(802, 726)
-        Me.Controls.Add(Me.PanelPlayer)
+        Me.ClientSize = New System.Drawing.Size(792, 573)
+        Me.Controls.Add(Me.BtStart)
+        Me.Controls.Add(Me.LabRule)
         Me.Controls.Add(Me.Panel1)
-        Me.Name = "FrmVCD"
-        Me.Text = "视频教程"
+        Me.Name = "FrmBeforExam"
+        Me.Text = "模拟考试"
         Me.Panel1.ResumeLayout(False)
         Me.Panel1.PerformLayout()
         Me.ResumeLayout(False)
@@ -120,7 +111,6 @@ Partial Class FrmVCD
     Friend WithEvents Panel2 As System.Windows.Forms.Panel
     Friend WithEvents LabMemo As System.Windows.Forms.Label
     Friend WithEvents LabMain As System.Windows.Forms.Label
-    Friend WithEvents BtStop As System.Windows.Forms.Button
-    Friend WithEvents BtPause As System.Windows.Forms.Button
-    Friend WithEvents PanelPlayer As System.Windows.Forms.Panel
+    Friend WithEvents LabRule As System.Windows.Forms.Label
+    Friend WithEvents BtStart As System.Windows.Forms.Button
 End Class

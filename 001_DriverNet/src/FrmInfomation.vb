@@ -1,4 +1,4 @@
-Public Class FrmMsg
+Public Class FrmInfomation
 
     '定义属性
     Private _MsgIco As Integer

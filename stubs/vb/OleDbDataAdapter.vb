@@ -1,0 +1,224 @@
+' Stand-in for the Jet OLE DB provider (System.Data.OleDb): the data adapter and command builder, handing Fill and Update to Mono.Data.Sqlite's.
+Imports System.Collections.Generic
+Imports System.ComponentModel
+Imports System.Data.Common
+Imports Mono.Data.Sqlite
+
+Namespace Global.System.Data.OleDb
+
+    ''' <summary>
+    ''' Fills tables from its <see cref="SelectCommand"/> and writes changed rows back, through a
+    ''' SQLite data adapter underneath. Rows are written by the commands set here or, for those
+    ''' left unset, by the ones an attached <see cref="OleDbCommandBuilder"/> derives.
+    ''' </summary>
+    Public NotInheritable Class OleDbDataAdapter
+        Inherits Component
+
+        Private ReadOnly mInner As New SqliteDataAdapter()
+        Private mBuilder As OleDbCommandBuilder
+        Private mSelectSql As String
+
+        Public Sub New()
+        End Sub
+
+        Public Sub New(ByVal selectCommand As OleDbCommand)
+            Me.SelectCommand = selectCommand
+        End Sub
+
+        Public Sub New(ByVal selectCommandText As String, ByVal selectConnection As OleDbConnection)
+            SelectCommand = New OleDbCommand(selectCommandText, selectConnection)
+        End Sub
+
+        Public Property SelectCommand As OleDbCommand
+        Public Property InsertCommand As OleDbCommand
+        Public Property UpdateCommand As OleDbCommand
+        Public Property DeleteCommand As OleDbCommand
+
+        Public Property MissingSchemaAction As MissingSchemaAction
+            Get
+                Return mInner.MissingSchemaAction
+            End Get
+            Set(ByVal value As MissingSchemaAction)
+                mInner.MissingSchemaAction = value
+            End Set
+        End Property
+
+        Public Property AcceptChangesDuringFill As Boolean
+            Get
+                Return mInner.AcceptChangesDuringFill
+            End Get
+            Set(ByVal value As Boolean)
+                mInner.AcceptChangesDuringFill = value
+            End Set
+        End Property
+
+        Public ReadOnly Property TableMappings As DataTableMappingCollection
+            Get
+                Return mInner.TableMappings
+            End Get
+        End Property
+
+        Friend ReadOnly Property Inner As SqliteDataAdapter
+            Get
+                Return mInner
+            End Get
+        End Property
+
+        Friend Property Builder As OleDbCommandBuilder
+            Get
+                Return mBuilder
+            End Get
+            Set(ByVal value As OleDbCommandBuilder)
+                mBuilder = value
+            End Set
+        End Property
+
+        ''' <summary>Adds (or refreshes) table "Table" of the data set; returns the number of rows read.</summary>
+        Public Function Fill(ByVal dataSet As DataSet) As Integer
+            Return Run(Function() mInner.Fill(dataSet))
+        End Function
+
+        ''' <summary>Adds (or refreshes) the named table of the data set; returns the number of rows read.</summary>
+        Public Function Fill(ByVal dataSet As DataSet, ByVal srcTable As String) As Integer
+            Return Run(Function() mInner.Fill(dataSet, srcTable))
+        End Function
+
+        Public Function Fill(ByVal dataTable As DataTable) As Integer
+            Return Run(Function() mInner.Fill(dataTable))
+        End Function
+
+        Public Function FillSchema(ByVal dataSet As DataSet, ByVal schemaType As SchemaType, ByVal srcTable As String) As DataTable()
+            Return Run(Function() mInner.FillSchema(dataSet, schemaType, srcTable))
+        End Function
+
+        ''' <summary>Writes the given rows (inserted, changed, deleted); returns the rows affected.</summary>
+        Public Function Update(ByVal dataRows() As DataRow) As Integer
+            Return Run(Function() mInner.Update(dataRows))
+        End Function
+
+        Public Function Update(ByVal dataSet As DataSet) As Integer
+            Return Run(Function() mInner.Update(dataSet))
+        End Function
+
+        Public Function Update(ByVal dataSet As DataSet, ByVal srcTable As String) As Integer
+            Return Run(Function() mInner.Update(dataSet, srcTable))
+        End Function
+
+        Public Function Update(ByVal dataTable As DataTable) As Integer
+            Return Run(Function() mInner.Update(dataTable))
+        End Function
+
+        ''' <summary>Hands our commands to the SQLite adapter as they stand now, then runs the work.</summary>
+        Private Function Run(Of T)(ByVal work As Func(Of T)) As T
+            If SelectCommand IsNot Nothing Then
+                Dim sql As String = SelectCommand.CommandText
+                If mBuilder IsNot Nothing AndAlso mSelectSql IsNot Nothing AndAlso mSelectSql <> sql Then mBuilder.RefreshSchema()
+                mSelectSql = sql
+            End If
+            Dim made As New List(Of SqliteCommand)
+            Try
+                mInner.SelectCommand = Sqlite(SelectCommand, made)
+                mInner.InsertCommand = Sqlite(InsertCommand, made)
+                mInner.UpdateCommand = Sqlite(UpdateCommand, made)
+                mInner.DeleteCommand = Sqlite(DeleteCommand, made)
+                Return work()
+            Catch ex As SqliteException
+                Throw New OleDbException(ex.Message, ex)
+            Finally
+                mInner.SelectCommand = Nothing
+                mInner.InsertCommand = Nothing
+                mInner.UpdateCommand = Nothing
+                mInner.DeleteCommand = Nothing
+                For Each c As SqliteCommand In made
+                    c.Dispose()
+                Next
+            End Try
+        End Function
+
+        Private Shared Function Sqlite(ByVal command As OleDbCommand, ByVal made As List(Of SqliteCommand)) As SqliteCommand
+            If command Is Nothing Then Return Nothing
+            Dim c As SqliteCommand = command.CreateSqlite()
+            made.Add(c)
+            Return c
+        End Function
+
+        Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+            If disposing Then mInner.Dispose()
+            MyBase.Dispose(disposing)
+        End Sub
+    End Class
+
+    ''' <summary>
+    ''' Derives the INSERT, UPDATE and DELETE of an adapter's rows from its select (through SQLite's
+    ''' command builder). The select must return the table's key column.
+    ''' </summary>
+    Public NotInheritable Class OleDbCommandBuilder
+        Inherits Component
+
+        Private ReadOnly mInner As New SqliteCommandBuilder()
+        Private mAdapter As OleDbDataAdapter
+
+        Public Sub New()
+        End Sub
+
+        Public Sub New(ByVal adapter As OleDbDataAdapter)
+            DataAdapter = adapter
+        End Sub
+
+        Public Property DataAdapter As OleDbDataAdapter
+            Get
+                Return mAdapter
+            End Get
+            Set(ByVal value As OleDbDataAdapter)
+                If mAdapter IsNot Nothing Then mAdapter.Builder = Nothing
+                mAdapter = value
+                If value Is Nothing Then
+                    mInner.DataAdapter = Nothing
+                Else
+                    value.Builder = Me
+                    mInner.DataAdapter = value.Inner
+                End If
+            End Set
+        End Property
+
+        Public Property QuotePrefix As String
+            Get
+                Return mInner.QuotePrefix
+            End Get
+            Set(ByVal value As String)
+                mInner.QuotePrefix = value
+            End Set
+        End Property
+
+        Public Property QuoteSuffix As String
+            Get
+                Return mInner.QuoteSuffix
+            End Get
+            Set(ByVal value As String)
+                mInner.QuoteSuffix = value
+            End Set
+        End Property
+
+        Public Property ConflictOption As ConflictOption
+            Get
+                Return mInner.ConflictOption
+            End Get
+            Set(ByVal value As ConflictOption)
+                mInner.ConflictOption = value
+            End Set
+        End Property
+
+        Public Sub RefreshSchema()
+            mInner.RefreshSchema()
+        End Sub
+
+        Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+            If disposing Then
+                DataAdapter = Nothing
+                mInner.Dispose()
+            End If
+            MyBase.Dispose(disposing)
+        End Sub
+    End Class
+
+End Namespace
