@@ -15,6 +15,11 @@ namespace DevExpress.XtraGrid.Columns {
 		ColumnFilterMode filterMode = ColumnFilterMode.Value;
 		readonly OptionsColumn optionsColumn = new OptionsColumn();
 		readonly OptionsColumnFilter optionsFilter = new OptionsColumnFilter();
+		ColumnFilterInfo filterInfo = ColumnFilterInfo.Empty;
+		public GridColumn() {
+			optionsColumn.Changed += delegate { LayoutChanged(); };
+			optionsFilter.Changed += delegate { LayoutChanged(); };
+		}
 		[DefaultValue(""), Localizable(true)]
 		public string Caption {
 			get { return caption; }
@@ -104,6 +109,18 @@ namespace DevExpress.XtraGrid.Columns {
 			set { filterMode = value; }
 		}
 		public ColumnFilterMode GetFilterMode() { return FilterMode; }
+		/// <summary>
+		/// The column's filter, such as the one the auto-filter row sets; the view shows only the
+		/// rows every column's filter keeps. Null sets ColumnFilterInfo.Empty, no filter.
+		/// </summary>
+		[Browsable(false), DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)]
+		public ColumnFilterInfo FilterInfo {
+			get { return filterInfo; }
+			set {
+				filterInfo = value ?? ColumnFilterInfo.Empty;
+				if(view != null) view.OnDataSourceChanged();
+			}
+		}
 		[DesignerSerializationVisibility(DesignerSerializationVisibility.Content)]
 		public OptionsColumn OptionsColumn { get { return optionsColumn; } }
 		[DesignerSerializationVisibility(DesignerSerializationVisibility.Content)]

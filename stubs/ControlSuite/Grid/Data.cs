@@ -37,9 +37,11 @@ namespace DevExpress.Data.Filtering
 	public enum BinaryOperatorType { Equal, Like }
 
 	/// <summary>
-	/// Compares a property with a value. The text form is "[Field] = value" or "[Field] Like 'pattern'",
-	/// where strings are quoted with doubled inner quotes, dates are written #yyyy-MM-dd HH:mm:ss#
-	/// and numbers in the invariant culture; % in a Like pattern matches any tail.
+	/// Compares a property with a value. The text form is a DataView RowFilter expression:
+	/// "[Field] = value" or "Convert([Field], 'System.String') LIKE 'pattern'" (so a number or date
+	/// field matches by its text too), where strings are quoted with doubled inner quotes, dates are
+	/// written #yyyy-MM-dd HH:mm:ss# and numbers in the invariant culture. A % at either end of a Like
+	/// pattern matches any text; any other %, *, [ or ] is matched as itself.
 	/// </summary>
 	public class BinaryOperator : CriteriaOperator
 	{
@@ -56,10 +58,22 @@ namespace DevExpress.Data.Filtering
 
 		public override string ToString()
 		{
+			if (OperatorType == BinaryOperatorType.Like)
+			{
+				return "Convert([" + PropertyName + "], 'System.String') LIKE " + FormatValue(EscapeLike(Convert.ToString(Value, CultureInfo.InvariantCulture)));
+			}
+			return "[" + PropertyName + "] = " + FormatValue(Value);
+		}
+
+		static string EscapeLike(string pattern)
+		{
 			StringBuilder text = new StringBuilder();
-			text.Append('[').Append(PropertyName).Append(']');
-			text.Append(OperatorType == BinaryOperatorType.Like ? " Like " : " = ");
-			text.Append(FormatValue(Value));
+			for (int i = 0; i < pattern.Length; i++)
+			{
+				char c = pattern[i];
+				bool wildcard = c == '%' && (i == 0 || i == pattern.Length - 1);
+				text.Append(!wildcard && "%*[]".IndexOf(c) >= 0 ? "[" + c + "]" : c.ToString());
+			}
 			return text.ToString();
 		}
 

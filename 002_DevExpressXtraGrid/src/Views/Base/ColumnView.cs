@@ -1,13 +1,18 @@
+using System;
 using System.Collections;
 using System.ComponentModel;
 using System.Data;
+using System.Text;
+using System.Windows.Forms;
 using DevExpress.XtraEditors.Repository;
 using DevExpress.XtraGrid.Columns;
 namespace DevExpress.XtraGrid.Views.Base {
 	/// <summary>
 	/// A view made of columns over the rows of its grid's data source. Row handles are row indexes
-	/// in the view's order (the source order, or the SortInfo order for a DataTable or DataView).
-	/// The option objects are made by the Create* factories, which a derived view overrides.
+	/// in the view's order (the source order, or for a DataTable, DataView or BindingSource over one
+	/// the SortInfo order, without the rows the columns' filters leave out). The option objects are
+	/// made by the Create* factories, which a derived view overrides. The grid shows the view and
+	/// follows each LayoutChanged.
 	/// </summary>
 	public abstract class ColumnView : BaseView {
 		readonly GridColumnCollection columns;
@@ -17,7 +22,7 @@ namespace DevExpress.XtraGrid.Views.Base {
 		readonly ColumnViewOptionsView optionsView;
 		int focusedRowHandle = InvalidRowHandle;
 		IList dataList;
-		bool dataListReady;
+		bool dataListReady, ownsDataList;
 		public event FocusedRowChangedEventHandler FocusedRowChanged;
 		public event FocusedColumnChangedEventHandler FocusedColumnChanged;
 		protected ColumnView() {
@@ -26,6 +31,8 @@ namespace DevExpress.XtraGrid.Views.Base {
 			optionsBehavior = CreateOptionsBehavior();
 			optionsSelection = CreateOptionsSelection();
 			optionsView = CreateOptionsView();
+			optionsBehavior.Changed += delegate { LayoutChanged(); };
+			optionsView.Changed += delegate { LayoutChanged(); };
 		}
 		protected virtual ColumnViewOptionsBehavior CreateOptionsBehavior() { return new ColumnViewOptionsBehavior(this); }
 		protected virtual ColumnViewOptionsSelection CreateOptionsSelection() { return new ColumnViewOptionsSelection(); }
@@ -84,7 +91,7 @@ namespace DevExpress.XtraGrid.Views.Base {
 			if(handler != null) handler(this, new FocusedColumnChangedEventArgs(prevFocusedColumn, focusedColumn));
 		}
 		/// <summary>
-		/// Scrolls the column into view; every column is in view while the grid draws nothing.
+		/// Scrolls the column into view; the grid already scrolls to the focused cell as it shows it.
 		/// </summary>
 		public virtual void MakeColumnVisible(GridColumn column) { }
 		/// <summary>
@@ -129,27 +136,82 @@ namespace DevExpress.XtraGrid.Views.Base {
 			return value == null ? "" : value.ToString();
 		}
 		/// <summary>
+		/// Refreshes the view; the grid showing it as its main view follows.
+		/// </summary>
+		public override void LayoutChanged() {
+			base.LayoutChanged();
+			if(!IsLoading && GridControl != null && GridControl.MainView == this) GridControl.SyncDisplay();
+		}
+		/// <summary>
 		/// The rows of the grid's data source when this view is the grid's main view; null otherwise.
+		/// A change in the list (rows added, removed or edited) refreshes the view.
 		/// </summary>
 		protected IList DataList {
 			get {
 				if(!dataListReady) {
 					dataList = CreateDataList();
 					dataListReady = true;
+					IBindingList bindingList = dataList as IBindingList;
+					if(bindingList != null) bindingList.ListChanged += OnListChanged;
 				}
 				return dataList;
 			}
+		}
+		void ReleaseDataList() {
+			IBindingList bindingList = dataList as IBindingList;
+			if(bindingList != null) bindingList.ListChanged -= OnListChanged;
+			// A DataView made for the view's order or filter stays registered with its table until
+			// disposed.
+			if(ownsDataList) ((DataView)dataList).Dispose();
+			ownsDataList = false;
+			dataList = null;
+			dataListReady = false;
+		}
+		void OnListChanged(object sender, ListChangedEventArgs e) {
+			FocusedRowHandle = focusedRowHandle;
+			CheckFocusedColumn();
+			LayoutChanged();
 		}
 		IList CreateDataList() {
 			if(GridControl == null || GridControl.MainView != this) return null;
 			object source = GridControl.DataSource;
 			IListSource listSource = source as IListSource;
 			IList list = listSource != null ? listSource.GetList() : source as IList;
-			// A sorted view of a table gets its own DataView, so the caller's view keeps its order.
-			DataView dataView = list as DataView;
-			string sort = SortInfo.GetSortString();
-			if(dataView != null && sort.Length > 0) list = new DataView(dataView.Table, dataView.RowFilter, sort, dataView.RowStateFilter);
-			return list;
+			// A sorted or filtered view of a table gets its own DataView, so the caller's view keeps
+			// its order and rows.
+			BindingSource bindingSource = list as BindingSource;
+			DataView dataView = (bindingSource != null ? bindingSource.List : list) as DataView;
+			string sort = SortInfo.GetSortString(), filter = GetFilterString();
+			if(dataView == null || sort.Length == 0 && filter.Length == 0) return list;
+			if(dataView.RowFilter.Length > 0) filter = filter.Length == 0 ? dataView.RowFilter : "(" + dataView.RowFilter + ") AND " + filter;
+			ownsDataList = true;
+			try {
+				return new DataView(dataView.Table, filter, sort, dataView.RowStateFilter);
+			}
+			catch(DataException) {
+				// A filter the table cannot evaluate (such as text typed for a number) keeps no row.
+				return new DataView(dataView.Table, "false", sort, dataView.RowStateFilter);
+			}
+		}
+		/// <summary>
+		/// The columns' filters joined by AND, in DataView RowFilter form; empty when none is set.
+		/// </summary>
+		string GetFilterString() {
+			StringBuilder filter = new StringBuilder();
+			foreach(GridColumn column in Columns) {
+				string criterion = column.FilterInfo.FilterString;
+				if(criterion.Length == 0) continue;
+				if(filter.Length > 0) filter.Append(" AND ");
+				filter.Append('(').Append(criterion).Append(')');
+			}
+			return filter.ToString();
+		}
+		/// <summary>
+		/// The type of the column's field; null for an unknown column or field.
+		/// </summary>
+		internal Type GetColumnType(GridColumn column) {
+			PropertyDescriptor property = GetColumnProperty(column);
+			return property == null ? null : property.PropertyType;
 		}
 		PropertyDescriptor GetColumnProperty(GridColumn column) {
 			IList list = DataList;
@@ -159,16 +221,22 @@ namespace DevExpress.XtraGrid.Views.Base {
 			return properties == null ? null : properties.Find(column.FieldName, true);
 		}
 		/// <summary>
-		/// Takes up a new data source or order: the first row gets the focus, and the focused column
-		/// stays if it is still a column of the view, else the first visible column allowing focus.
+		/// Takes up a new data source, order or filter: the first row gets the focus.
 		/// </summary>
 		protected internal override void OnDataSourceChanged() {
-			dataList = null;
-			dataListReady = false;
+			ReleaseDataList();
 			if(IsLoading) return;
 			FocusedRowHandle = 0;
-			if(FocusedColumn == null || FocusedColumn.View != this) FocusedColumn = GetFirstFocusableColumn();
+			CheckFocusedColumn();
 			LayoutChanged();
+		}
+		/// <summary>
+		/// Once there are rows, the focused column stays if it is still a column of the view, else
+		/// the first visible column allowing focus takes it. Without rows nothing is focused, and no
+		/// focus event comes before a row can be focused.
+		/// </summary>
+		void CheckFocusedColumn() {
+			if(RowCount > 0 && (FocusedColumn == null || FocusedColumn.View != this)) FocusedColumn = GetFirstFocusableColumn();
 		}
 		GridColumn GetFirstFocusableColumn() {
 			GridColumn first = null, firstFocusable = null;

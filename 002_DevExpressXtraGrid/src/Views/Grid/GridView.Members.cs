@@ -11,7 +11,7 @@ using DevExpress.XtraGrid.Views.Grid.ViewInfo;
 namespace DevExpress.XtraGrid.Views.Grid {
 	/// <summary>
 	/// The grid view's state: its option objects, layout fields (each at its DefaultValue when
-	/// made), appearances, view info and focus. The view draws nothing yet.
+	/// made), appearances, view info and focus. The grid control shows it.
 	/// </summary>
 	public partial class GridView : DevExpress.Skins.ISkinProvider {
 		readonly GridOptionsHint _optionsHint;
@@ -66,6 +66,21 @@ namespace DevExpress.XtraGrid.Views.Grid {
 		protected override ColumnViewOptionsSelection CreateOptionsSelection() { return new GridOptionsSelection(); }
 		protected override ColumnViewOptionsView CreateOptionsView() { return new GridOptionsView(); }
 		protected virtual GridViewInfo CreateViewInfo() { return new GridViewInfo(this); }
+		/// <summary>
+		/// The auto-filter row (GridControl.AutoFilterRowHandle) holds each column's filter value.
+		/// </summary>
+		public override object GetRowCellValue(int rowHandle, GridColumn column) {
+			if(rowHandle != GridControl.AutoFilterRowHandle) return base.GetRowCellValue(rowHandle, column);
+			return column == null ? null : column.FilterInfo.Value;
+		}
+		/// <summary>
+		/// A value written into the auto-filter row filters the rows by the column, through
+		/// CreateFilterRowInfo (null or empty clears it); a column not allowing it is left as is.
+		/// </summary>
+		public override void SetRowCellValue(int rowHandle, GridColumn column, object value) {
+			if(rowHandle != GridControl.AutoFilterRowHandle) base.SetRowCellValue(rowHandle, column, value);
+			else if(column != null && column.OptionsFilter.AllowAutoFilter) column.FilterInfo = CreateFilterRowInfo(column, value);
+		}
 		[DesignerSerializationVisibility(DesignerSerializationVisibility.Content)]
 		public GridViewAppearances Appearance { get { return appearance; } }
 		[Browsable(false)]
