@@ -1,0 +1,62 @@
+Imports System.IO
+Imports Driver.Net
+Imports DevExpress.XtraNavBar
+
+' The start as ModTest.Main does it: the school record (its archive unpacked), then Mainfrm's Load.
+
+Public Class StartTests
+    Inherits DbTest
+
+    Private Shared Function TmpPath() As String
+        Return CStr(GetType(Conn).Assembly.GetType("Driver.Net.ModPub", True).GetMethod("GetTmpPath").Invoke(Nothing, Nothing))
+    End Function
+
+    ' ModTest.UnZip runs rar from Application.StartupPath, which in a test is the test host's folder.
+    Public Sub New()
+        Dim rar As String = Path.Combine(Application.StartupPath, "rar")
+        If Not File.Exists(rar) Then
+            Dim built As String = Path.Combine(Path.GetDirectoryName(Path.GetDirectoryName(TestDb.BuiltDatabase())), "rar")
+            Process.Start("cp", "-p """ & built & """ """ & rar & """").WaitForExit()
+        End If
+    End Sub
+
+    <Fact>
+    Public Sub School_UnpacksItsInfoArchiveIntoTheTempFolder()
+        Dim page As String = TmpPath() & New School(False).InfoName
+        File.Delete(page)
+
+        Dim sch As New School
+        Assert.True(File.Exists(page))
+        Assert.Equal(page, sch.FullFilePath)
+        Assert.Contains("示例驾校", File.ReadAllText(page))
+    End Sub
+
+    <Fact>
+    Public Sub MainWindow_AfterLoad_RefusesAMismatchedCodeAndBuildsTheNavigationFromCategory()
+        My.Computer.Registry.SetValue("HKEY_LOCAL_MACHINE\SOFTWARE\DrvNet\Reg", "RegCode", "not-the-machine-code")
+        Dim fr As New Mainfrm
+        fr.SchoolInfo = New School(False)
+        Try
+            fr.Show()
+            Assert.Equal("【才饮软件工作室】(受限版)", fr.Text)
+            Assert.Equal(100, TestDb.TopNum)
+            Assert.True(fr.Controls.Find("PictureBox3", True)(0).Visible)
+            Assert.StartsWith("【才饮软件工作室】    地址:", fr.Controls.Find("LabAddress", True)(0).Text)
+
+            Dim nav As NavBarControl = CType(fr.Controls.Find("NavBarControl1", True)(0), NavBarControl)
+            Dim groups As DataRowCollection = TestDb.Rows("select * from Category where Depth=0 and disable=0 order by [Index]")
+            Assert.Equal(groups.Count, nav.Groups.Count)
+            For g As Integer = 0 To groups.Count - 1
+                Assert.Equal(CStr(groups(g)("Caption")), nav.Groups(g).Caption)
+                Dim items As DataRowCollection = TestDb.Rows("select * from Category where parent=" & groups(g)("ID") & " order by [Index]")
+                Assert.Equal(items.Count, nav.Groups(g).ItemLinks.Count)
+                For i As Integer = 0 To items.Count - 1
+                    Assert.Equal(CStr(items(i)("Caption")), nav.Groups(g).ItemLinks(i).Item.Caption)
+                Next
+            Next
+            Assert.Contains(fr.MdiChildren, Function(f) TypeOf f Is FrmSchollInfo)
+        Finally
+            fr.Dispose()
+        End Try
+    End Sub
+End Class
