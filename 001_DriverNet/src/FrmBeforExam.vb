@@ -57,6 +57,8 @@ Public Class FrmBeforExam
         frm.FrmCarCatagory = m_CarCatagory
         frm.LabCaption = LabCaption
         frm.ShowDialog(Me)
+        ' Exam() adds to the pool without clearing it: the next start needs a fresh CarCatagory.
+        m_CarCatagory = New CarCatagory
     End Sub
 
 End Class

@@ -422,24 +422,25 @@ Partial Public Class FrmExam
     Dim MouseDowning As Boolean = False
     Private Sub LabAnsC_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles LabAnsA.MouseDown, LabAnsB.MouseDown, LabAnsC.MouseDown, LabA.MouseDown, LabB.MouseDown, LabC.MouseDown
         MouseDowning = True
-        ' The sunken border shows a label as pressed. MouseUp and MouseLeave restore it.
-        CType(sender, Label).BorderStyle = BorderStyle.Fixed3D
+        ' A grey background shows a label as pressed; MouseUp and MouseLeave restore it. (A border
+        ' change here rebuilds the label's window under Mono, and the click is lost.)
+        CType(sender, Label).BackColor = SystemColors.Control
     End Sub
 
     Private Sub LabAnsC_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles LabAnsA.MouseUp, LabAnsB.MouseUp, LabAnsC.MouseUp, LabA.MouseUp, LabB.MouseUp, LabC.MouseUp
         MouseDowning = False
-        CType(sender, Label).BorderStyle = BorderStyle.None
+        CType(sender, Label).BackColor = Color.Empty
     End Sub
 
     Private Sub LabAnsC_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles LabAnsA.MouseMove, LabAnsB.MouseMove, LabAnsC.MouseMove, LabA.MouseMove, LabB.MouseMove, LabC.MouseMove
         If MouseDowning Then
-            CType(sender, Label).BorderStyle = BorderStyle.Fixed3D
+            CType(sender, Label).BackColor = SystemColors.Control
         End If
     End Sub
 
     Private Sub LabAnsC_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles LabAnsA.MouseLeave, LabAnsB.MouseLeave, LabAnsC.MouseLeave, LabA.MouseLeave, LabB.MouseLeave, LabC.MouseLeave
         If MouseDowning Then
-            CType(sender, Label).BorderStyle = BorderStyle.None
+            CType(sender, Label).BackColor = Color.Empty
             MouseDowning = False
         End If
     End Sub

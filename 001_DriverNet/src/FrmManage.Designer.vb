@@ -27,6 +27,9 @@ Partial Class FrmManage
         Me.BtChapter = New System.Windows.Forms.Button
         Me.BtQAList = New System.Windows.Forms.Button
         Me.BtClearAim = New System.Windows.Forms.Button
+        Me.BtQAAdd = New System.Windows.Forms.Button
+        Me.BtQAMod = New System.Windows.Forms.Button
+        Me.BtQADel = New System.Windows.Forms.Button
         Me.Label1 = New System.Windows.Forms.Label
         Me.CmbList = New System.Windows.Forms.ComboBox
         Me.LvwQA = New System.Windows.Forms.ListView
@@ -115,6 +118,33 @@ Partial Class FrmManage
         Me.BtClearAim.Text = "清除有的放矢错题记录"
         Me.BtClearAim.UseVisualStyleBackColor = True
         '
+        'BtQAAdd
+        '
+        Me.BtQAAdd.Location = New System.Drawing.Point(275, 128)
+        Me.BtQAAdd.Name = "BtQAAdd"
+        Me.BtQAAdd.Size = New System.Drawing.Size(75, 23)
+        Me.BtQAAdd.TabIndex = 8
+        Me.BtQAAdd.Text = "增加题目"
+        Me.BtQAAdd.UseVisualStyleBackColor = True
+        '
+        'BtQAMod
+        '
+        Me.BtQAMod.Location = New System.Drawing.Point(356, 128)
+        Me.BtQAMod.Name = "BtQAMod"
+        Me.BtQAMod.Size = New System.Drawing.Size(75, 23)
+        Me.BtQAMod.TabIndex = 9
+        Me.BtQAMod.Text = "修改题目"
+        Me.BtQAMod.UseVisualStyleBackColor = True
+        '
+        'BtQADel
+        '
+        Me.BtQADel.Location = New System.Drawing.Point(437, 128)
+        Me.BtQADel.Name = "BtQADel"
+        Me.BtQADel.Size = New System.Drawing.Size(75, 23)
+        Me.BtQADel.TabIndex = 10
+        Me.BtQADel.Text = "删除题目"
+        Me.BtQADel.UseVisualStyleBackColor = True
+        '
         'Label1
         '
         Me.Label1.AutoSize = True
@@ -172,6 +202,9 @@ Partial Class FrmManage
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.BackColor = System.Drawing.Color.White
         Me.ClientSize = New System.Drawing.Size(792, 573)
+        Me.Controls.Add(Me.BtQADel)
+        Me.Controls.Add(Me.BtQAMod)
+        Me.Controls.Add(Me.BtQAAdd)
         Me.Controls.Add(Me.LvwQA)
         Me.Controls.Add(Me.BtQAList)
         Me.Controls.Add(Me.CmbList)
@@ -196,6 +229,9 @@ Partial Class FrmManage
     Friend WithEvents BtChapter As System.Windows.Forms.Button
     Friend WithEvents BtQAList As System.Windows.Forms.Button
     Friend WithEvents BtClearAim As System.Windows.Forms.Button
+    Friend WithEvents BtQAAdd As System.Windows.Forms.Button
+    Friend WithEvents BtQAMod As System.Windows.Forms.Button
+    Friend WithEvents BtQADel As System.Windows.Forms.Button
     Friend WithEvents Label1 As System.Windows.Forms.Label
     Friend WithEvents CmbList As System.Windows.Forms.ComboBox
     Friend WithEvents LvwQA As System.Windows.Forms.ListView

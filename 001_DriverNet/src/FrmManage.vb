@@ -63,6 +63,13 @@ Public Class FrmManage
 
     Private Sub BtQAList_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtQAList.Click
         If Not CanMaintain() Then Exit Sub
+        ShowQAList()
+    End Sub
+
+    ''' <summary>
+    ''' Lists the questions of the chapter picked in CmbList ("全部" lists every question).
+    ''' </summary>
+    Private Sub ShowQAList()
         Dim objTmp As New Chapter
         Dim dt As DataTable = objTmp.GetQAByChapterDataTable(CmbListID(CmbList.SelectedIndex))
         LvwQA.BeginUpdate()
@@ -75,6 +82,42 @@ Public Class FrmManage
             LvwQA.Items.Add(item)
         Next
         LvwQA.EndUpdate()
+    End Sub
+
+    Private Sub BtQAAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtQAAdd.Click
+        If Not CanMaintain() Then Exit Sub
+        ' FrmQAndA treats a negative QAID as a new question.
+        EditQA(-1, "增加题目")
+    End Sub
+
+    Private Sub BtQAMod_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtQAMod.Click
+        If Not CanMaintain() Then Exit Sub
+        If LvwQA.SelectedItems.Count = 0 Then Exit Sub
+        EditQA(CInt(LvwQA.SelectedItems(0).Tag), "修改题目")
+    End Sub
+
+    Private Sub EditQA(ByVal QAID As Integer, ByVal Title As String)
+        Dim frm As New FrmQAndA
+        frm.QAID = QAID
+        frm.Title = Title
+        frm.ShowDialog(Me)
+        ShowQAList()
+    End Sub
+
+    Private Sub BtQADel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtQADel.Click
+        If Not CanMaintain() Then Exit Sub
+        If LvwQA.SelectedItems.Count = 0 Then Exit Sub
+        Dim item As ListViewItem = LvwQA.SelectedItems(0)
+        Dim msg As New ClsMessage
+        msg.Parent = Me
+        If msg.Show("题号 = " & item.Text & vbCrLf & item.SubItems(2).Text, MsgBoxStyle.YesNo, "删除题目", "确定要删除吗？") = Windows.Forms.DialogResult.Yes Then
+            Dim QA As New QAndA(CInt(item.Tag), 0)
+            If QA.DelItem.AffectedNum = 0 Then
+                msg.Show("删除失败！", MsgBoxStyle.OkOnly, "删除题目", "")
+            Else
+                ShowQAList()
+            End If
+        End If
     End Sub
 
     Private Sub BtClearAim_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtClearAim.Click

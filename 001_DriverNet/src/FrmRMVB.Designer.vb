@@ -26,7 +26,9 @@ Partial Class FrmRMVB
         Me.LabMemo = New System.Windows.Forms.Label
         Me.LabMain = New System.Windows.Forms.Label
         Me.PanelPlayer = New System.Windows.Forms.Panel
+        Me.VideoPlayer1 = New VideoPlayer
         Me.Panel1.SuspendLayout()
+        Me.PanelPlayer.SuspendLayout()
         Me.SuspendLayout()
         '
         'Panel1
@@ -95,11 +97,20 @@ Partial Class FrmRMVB
         '
         'PanelPlayer
         '
+        Me.PanelPlayer.Controls.Add(Me.VideoPlayer1)
         Me.PanelPlayer.Dock = System.Windows.Forms.DockStyle.Fill
         Me.PanelPlayer.Location = New System.Drawing.Point(0, 78)
         Me.PanelPlayer.Name = "PanelPlayer"
         Me.PanelPlayer.Size = New System.Drawing.Size(802, 648)
         Me.PanelPlayer.TabIndex = 4
+        '
+        'VideoPlayer1
+        '
+        Me.VideoPlayer1.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.VideoPlayer1.Location = New System.Drawing.Point(0, 0)
+        Me.VideoPlayer1.Name = "VideoPlayer1"
+        Me.VideoPlayer1.Size = New System.Drawing.Size(802, 648)
+        Me.VideoPlayer1.TabIndex = 0
         '
         'FrmRMVB
         '
@@ -113,6 +124,7 @@ Partial Class FrmRMVB
         Me.Text = "视频教程"
         Me.Panel1.ResumeLayout(False)
         Me.Panel1.PerformLayout()
+        Me.PanelPlayer.ResumeLayout(False)
         Me.ResumeLayout(False)
 
     End Sub
@@ -123,4 +135,5 @@ Partial Class FrmRMVB
     Friend WithEvents BtStop As System.Windows.Forms.Button
     Friend WithEvents BtPause As System.Windows.Forms.Button
     Friend WithEvents PanelPlayer As System.Windows.Forms.Panel
+    Friend WithEvents VideoPlayer1 As VideoPlayer
 End Class

@@ -146,8 +146,8 @@ Public Class Mainfrm
             Case Else
         End Select
 
-        ' The ID is added for every category that gets this far. That includes the modal dialogs
-        ' 201 and 202 and any category that matches no case.
+        ' The ID is added for every category that gets this far, including any category that
+        ' matches no case. The modal dialogs 201 and 202 remove it again once they close.
         CountOfOpenfrm.Add(nID)
         Select Case ds.Category
             Case 0
@@ -279,9 +279,11 @@ Public Class Mainfrm
             Case 201
                 Dim modSchoolForm As New FrmModSchool
                 modSchoolForm.ShowDialog(Me)
+                CloseChildFrm(nID)
             Case 202
                 Dim modStudyForm As New FrmModStudy
                 modStudyForm.ShowDialog(Me)
+                CloseChildFrm(nID)
 
         End Select
 

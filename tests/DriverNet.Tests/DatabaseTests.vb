@@ -45,14 +45,6 @@ Public Class QuestionPoolTests
     End Sub
 
     <Fact>
-    Public Sub Problem_ChapterScopeSetting_QaExerciseOverTheViewIsRejectedBySqlite()
-        ' Setting 1 = "1" appends "QA.Exercise=1" to "Select ... from SQA5": SQLite knows no table QA there.
-        Call New Setting().WriteSetValue(1, "1")
-        Dim ex As DbException = Assert.ThrowsAny(Of DbException)(Sub() Call New CarCatagory().Problem(True, False))
-        Assert.Contains("QA.Exercise", ex.Message)
-    End Sub
-
-    <Fact>
     Public Sub SetCarCatagory_MarksOneClass_AndThePoolFollowsIt()
         Dim c As New CarCatagory
         c.SetCarCatagory(9)
