@@ -646,10 +646,10 @@ Public Class CarCatagory
         End If
 
         Randomize()
-        ' Randomize reseeds from the system timer on every draw. A negative index returns -1 and
-        ' leaves the history slot unchanged.
-        index = Int((ArraySourProblem.Count - 1) * Rnd())
-        If index < 0 Then
+        ' Randomize reseeds from the system timer on every draw. Any question left in the pool may be
+        ' drawn; an empty pool returns -1 and leaves the history slot unchanged.
+        index = Int(ArraySourProblem.Count * Rnd())
+        If index >= ArraySourProblem.Count Then
             Return -1
         End If
         TemSuiJi = ArraySourProblem.Item(index)

@@ -25,7 +25,7 @@ Public Class FrmRMVB
         LabMemo.Text = mStudy.Description
         ' CheckInstalled takes CDRomPath from the registry's InstallPath; CheckCDROM then looks for
         ' the marker file in its Video folder, else on the drives.
-        'CheckInstalled()
+        CheckInstalled()
         If CheckCDROM() Then
             VideoPlayer1.FileName = CDRomPath & "\Video\" & mStudy.Filename
             VideoPlayer1.Play()

@@ -346,6 +346,7 @@ Public Class Mainfrm
         Dim aboutForm As FrmAbout
         aboutForm = New FrmAbout
         aboutForm.ShowDialog(Me)
+        aboutForm.Dispose()
     End Sub
 
     Private Sub PictureBox1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox1.Click
@@ -356,6 +357,7 @@ Public Class Mainfrm
         Dim regForm As FrmReg
         regForm = New FrmReg
         regForm.ShowDialog(Me)
+        regForm.Dispose()
     End Sub
 
 

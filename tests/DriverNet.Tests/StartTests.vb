@@ -32,15 +32,13 @@ Public Class StartTests
     End Sub
 
     <Fact>
-    Public Sub MainWindow_AfterLoad_RefusesAMismatchedCodeAndBuildsTheNavigationFromCategory()
-        My.Computer.Registry.SetValue("HKEY_LOCAL_MACHINE\SOFTWARE\DrvNet\Reg", "RegCode", "not-the-machine-code")
+    Public Sub MainWindow_AfterLoad_ShowsTheSchoolAndBuildsTheNavigationFromCategory()
+        ' The registration check at start is tested with FrmReg in VideoRegTests.
         Dim fr As New Mainfrm
         fr.SchoolInfo = New School(False)
         Try
             fr.Show()
-            Assert.Equal("【才饮软件工作室】(受限版)", fr.Text)
-            Assert.Equal(100, TestDb.TopNum)
-            Assert.True(fr.Controls.Find("PictureBox3", True)(0).Visible)
+            Assert.StartsWith("【才饮软件工作室】", fr.Text)
             Assert.StartsWith("【才饮软件工作室】    地址:", fr.Controls.Find("LabAddress", True)(0).Text)
 
             Dim nav As NavBarControl = CType(fr.Controls.Find("NavBarControl1", True)(0), NavBarControl)

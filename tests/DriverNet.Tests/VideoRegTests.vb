@@ -69,7 +69,10 @@ Public Class VideoRegTests
             Dim nav As NavBarControl = CType(fr.Controls.Find("NavBarControl1", True)(0), NavBarControl)
             Dim link As NavBarItemLink = nav.Groups.Cast(Of NavBarGroup)().SelectMany(Function(g) g.ItemLinks.Cast(Of NavBarItemLink)()).
                 First(Function(l) CInt(l.Item.Tag) = VideoStudy().Id)
-            link.PerformClick()
+            ' A message here would mean the video was not found: it is read and closed, not waited on.
+            Dim message As String = Nothing
+            CloseWhenShown("FrmMessage", Sub(f) message = f.Controls.Find("TxtMessage", True)(0).Text, Sub() link.PerformClick())
+            Assert.Null(message)
 
             Dim rm As Form = fr.MdiChildren.Single(Function(f) TypeOf f Is FrmRMVB)
             Dim p As VideoPlayer = Player(rm)
