@@ -62,13 +62,7 @@ namespace DevExpress.XtraGrid {
 		/// One display column per visible view column, in VisibleIndex order.
 		/// </summary>
 		void SyncColumns(ColumnView view) {
-			List<GridColumn> shown = new List<GridColumn>();
-			if(view != null)
-				foreach(GridColumn column in view.Columns)
-					if(column.Visible) shown.Add(column);
-			shown.Sort(delegate(GridColumn a, GridColumn b) {
-				return a.VisibleIndex != b.VisibleIndex ? a.VisibleIndex.CompareTo(b.VisibleIndex) : a.AbsoluteIndex.CompareTo(b.AbsoluteIndex);
-			});
+			List<GridColumn> shown = view != null ? view.Columns.GetVisibleColumns() : new List<GridColumn>();
 			bool same = shown.Count == Columns.Count;
 			for(int i = 0; same && i < shown.Count; i++) same = Columns[i].Tag == shown[i];
 			if(!same) {

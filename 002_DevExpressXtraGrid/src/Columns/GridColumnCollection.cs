@@ -1,4 +1,5 @@
 using System.Collections;
+using System.Collections.Generic;
 using DevExpress.XtraGrid.Views.Base;
 namespace DevExpress.XtraGrid.Columns {
 	/// <summary>
@@ -27,6 +28,18 @@ namespace DevExpress.XtraGrid.Columns {
 					if(column.Visible) count++;
 				return count;
 			}
+		}
+		/// <summary>
+		/// The visible columns in display order: by VisibleIndex, then by AbsoluteIndex.
+		/// </summary>
+		internal List<GridColumn> GetVisibleColumns() {
+			List<GridColumn> shown = new List<GridColumn>();
+			foreach(GridColumn column in this)
+				if(column.Visible) shown.Add(column);
+			shown.Sort(delegate(GridColumn a, GridColumn b) {
+				return a.VisibleIndex != b.VisibleIndex ? a.VisibleIndex.CompareTo(b.VisibleIndex) : a.AbsoluteIndex.CompareTo(b.AbsoluteIndex);
+			});
+			return shown;
 		}
 		protected override void OnInsertComplete(int index, object value) { Reindex(); }
 		protected override void OnRemoveComplete(int index, object value) {

@@ -1,5 +1,6 @@
 using System;
 using System.Collections;
+using System.Collections.Generic;
 using System.ComponentModel;
 using System.Data;
 using System.Text;
@@ -239,13 +240,10 @@ namespace DevExpress.XtraGrid.Views.Base {
 			if(RowCount > 0 && (FocusedColumn == null || FocusedColumn.View != this)) FocusedColumn = GetFirstFocusableColumn();
 		}
 		GridColumn GetFirstFocusableColumn() {
-			GridColumn first = null, firstFocusable = null;
-			foreach(GridColumn column in Columns) {
-				if(!column.Visible) continue;
-				if(first == null || column.VisibleIndex < first.VisibleIndex) first = column;
-				if(column.OptionsColumn.AllowFocus && (firstFocusable == null || column.VisibleIndex < firstFocusable.VisibleIndex)) firstFocusable = column;
-			}
-			return firstFocusable ?? first;
+			List<GridColumn> shown = Columns.GetVisibleColumns();
+			foreach(GridColumn column in shown)
+				if(column.OptionsColumn.AllowFocus) return column;
+			return shown.Count > 0 ? shown[0] : null;
 		}
 	}
 }
