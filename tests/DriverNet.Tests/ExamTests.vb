@@ -10,12 +10,7 @@ Imports DevExpress.XtraGrid.Views.Grid
 Public Class ExamTests
     Inherits DbTest
 
-    Private Shared ReadOnly ModTest As Type = GetType(Conn).Assembly.GetType("Driver.Net.ModTest", True)
     Private Failure As Exception
-
-    Private Shared Function Ctl(Of T As Control)(ByVal f As Form, ByVal name As String) As T
-        Return CType(f.Controls.Find(name, True)(0), T)
-    End Function
 
     ' What a key press reaches through KeyPreview: the form's KeyDown.
     Private Shared Sub Press(ByVal f As Form, ByVal key As Keys)

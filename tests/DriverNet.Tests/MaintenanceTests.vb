@@ -11,59 +11,9 @@ Imports DevExpress.XtraNavBar
 Public Class MaintenanceTests
     Inherits DbTest
 
-    ''' <summary>
-    ''' Runs trigger, which shows a dialog modally, and lets reply act on that dialog once it is
-    ''' visible. A dialog still open after 20 s is closed so the test fails instead of hanging.
-    ''' </summary>
-    Private Shared Sub Answer(ByVal isDialog As Func(Of Form, Boolean), ByVal trigger As Action, ByVal reply As Action(Of Form))
-        Dim replied As Boolean = False
-        Dim failed As Exception = Nothing
-        Dim started As DateTime = DateTime.Now
-        Dim tm As New Timer With {.Interval = 50}
-        Dim watchdog As New Timer With {.Interval = 1000}
-        AddHandler tm.Tick, Sub()
-                                Dim f As Form = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(x) x.Visible AndAlso isDialog(x))
-                                If f Is Nothing Then Return
-                                tm.Stop()
-                                replied = True
-                                Try
-                                    reply(f)
-                                Catch ex As Exception
-                                    failed = ex
-                                    f.Close()
-                                End Try
-                            End Sub
-        AddHandler watchdog.Tick, Sub()
-                                      If (DateTime.Now - started).TotalSeconds < 20 Then Return
-                                      watchdog.Stop()
-                                      For Each f As Form In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Modal).ToList()
-                                          If failed Is Nothing Then failed = New TimeoutException(f.GetType().Name & " was left open")
-                                          f.Close()
-                                      Next
-                                  End Sub
-        tm.Start()
-        watchdog.Start()
-        Try
-            trigger()
-        Finally
-            tm.Dispose()
-            watchdog.Dispose()
-        End Try
-        If failed IsNot Nothing Then Throw New Exception("Answering the dialog failed", failed)
-        Assert.True(replied, "the dialog never showed")
-    End Sub
-
-    Private Shared Sub Answer(Of T As Form)(ByVal trigger As Action, ByVal reply As Action(Of T))
-        Answer(Function(f) TypeOf f Is T, trigger, Sub(f) reply(CType(f, T)))
-    End Sub
-
     ''' <summary>Mono's MsgBox window.</summary>
     Private Shared Function IsMsgBox(ByVal f As Form) As Boolean
         Return f.GetType().Name = "MessageBoxForm"
-    End Function
-
-    Private Shared Function Ctl(Of T As Control)(ByVal f As Control, ByVal name As String) As T
-        Return CType(f.Controls.Find(name, True)(0), T)
     End Function
 
     Private Shared Sub Click(ByVal f As Control, ByVal name As String)

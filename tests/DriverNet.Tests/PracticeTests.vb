@@ -8,18 +8,10 @@ Imports Driver.Net
 Public Class PracticeTests
     Inherits DbTest
 
-    ' Study pages unpack through ModTest.UnZip, which runs rar from Application.StartupPath (the test host's folder).
+    ' Study pages unpack through ModTest.UnZip.
     Public Sub New()
-        Dim rar As String = Path.Combine(Application.StartupPath, "rar")
-        If Not File.Exists(rar) Then
-            Dim built As String = Path.Combine(Path.GetDirectoryName(Path.GetDirectoryName(TestDb.BuiltDatabase())), "rar")
-            Process.Start("cp", "-p """ & built & """ """ & rar & """").WaitForExit()
-        End If
+        TestDb.EnsureRar()
     End Sub
-
-    Private Shared Function Find(Of T As Control)(ByVal form As Form, ByVal name As String) As T
-        Return CType(form.Controls.Find(name, True)(0), T)
-    End Function
 
     Private Shared Sub Raise(ByVal target As Control, ByVal method As String, ByVal e As EventArgs)
         GetType(Control).GetMethod(method, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(target, {e})
@@ -27,14 +19,14 @@ Public Class PracticeTests
 
     <Fact>
     Public Sub StudyPage_ListsTheSections_AndUnpacksTheChosenArchive()
-        Dim tmp As String = CStr(GetType(Conn).Assembly.GetType("Driver.Net.ModPub", True).GetMethod("GetTmpPath").Invoke(Nothing, Nothing))
+        Dim tmp As String = TestDb.TmpPath()
         File.Delete(tmp & "tips2.htm")
         Dim frm As New FrmMutiInfo With {.FrmStudy = New Study(12), .Tag = 12}
         Try
             frm.Show()
-            Dim list As ComboBox = Find(Of ComboBox)(frm, "CmbList")
+            Dim list As ComboBox = Ctl(Of ComboBox)(frm, "CmbList")
             Assert.Equal({"第一节 出车前检查", "第二节 起步与停车"}, list.Items.Cast(Of String)())
-            Dim page As Object = Find(Of Control)(frm, "WebBrowser1") ' the WebBrowser stand-in, late bound: its name is ambiguous here
+            Dim page As Object = Ctl(Of Control)(frm, "WebBrowser1") ' the WebBrowser stand-in, late bound: its name is ambiguous here
             Assert.Contains("看轮胎", page.PageText)
 
             list.SelectedIndex = 1
@@ -72,17 +64,17 @@ Public Class PracticeTests
         Dim frm As New FrmAnswer With {.FrmStudy = New Study(21), .FrmCarCatagory = c, .Tag = 21}
         Try
             frm.Show()
-            Assert.Equal("题目1：示例选择题，关于灯光，哪一项是对的？", Find(Of Label)(frm, "LabQuestion").Text)
+            Assert.Equal("题目1：示例选择题，关于灯光，哪一项是对的？", Ctl(Of Label)(frm, "LabQuestion").Text)
             Assert.Equal("2", New QAndA(1).Ans)
-            Dim mark As PictureBox = Find(Of PictureBox)(frm, "PicAns")
+            Dim mark As PictureBox = Ctl(Of PictureBox)(frm, "PicAns")
 
             Raise(frm, "OnKeyDown", New KeyEventArgs(Keys.A))
-            Assert.Equal("__A________", Find(Of Label)(frm, "LabAns").Text)
+            Assert.Equal("__A________", Ctl(Of Label)(frm, "LabAns").Text)
             Assert.NotNull(mark.Image)
             Assert.Equal({1L}, TestDb.Rows("select Aim from Aim").Cast(Of DataRow)().Select(Function(r) CLng(r(0))))
 
-            Raise(Find(Of Label)(frm, "LabAnsB"), "OnClick", EventArgs.Empty)
-            Assert.Equal("__B________", Find(Of Label)(frm, "LabAns").Text)
+            Raise(Ctl(Of Label)(frm, "LabAnsB"), "OnClick", EventArgs.Empty)
+            Assert.Equal("__B________", Ctl(Of Label)(frm, "LabAns").Text)
             Assert.Equal(1, TestDb.Rows("select Aim from Aim").Count)
         Finally
             frm.Close()
@@ -93,35 +85,29 @@ Public Class PracticeTests
     Public Sub Find_SearchesAllOrOneChapter_AndDoubleClickShowsTheAnswer()
         Dim frm As New FrmFind With {.FrmStudy = New Study(26), .Tag = 26}
         Dim shown As String = Nothing
-        Dim closer As New Timer With {.Interval = 100}
-        AddHandler closer.Tick, Sub()
-                                    Dim dlg As Form = Application.OpenForms.OfType(Of FrmShowAns)().FirstOrDefault()
-                                    If dlg Is Nothing OrElse Not dlg.Visible Then Return
-                                    closer.Stop()
-                                    shown = Find(Of Label)(dlg, "LabQuestion").Text & "|" & Find(Of Label)(dlg, "LabAns").Text & "|" &
-                                            CObj(Find(Of Control)(dlg, "Referrence")).Url.AbsolutePath
-                                    dlg.Close()
-                                End Sub
         Try
             frm.Show()
-            Dim list As ComboBox = Find(Of ComboBox)(frm, "CmbList")
+            Dim list As ComboBox = Ctl(Of ComboBox)(frm, "CmbList")
             Assert.Equal("全部", list.Text)
-            Find(Of TextBox)(frm, "TxtFind").Text = "灯光"
-            Find(Of Button)(frm, "Button1").PerformClick()
-            Dim grid As DevExpress.XtraGrid.GridControl = Find(Of DevExpress.XtraGrid.GridControl)(frm, "GridControl1")
+            Ctl(Of TextBox)(frm, "TxtFind").Text = "灯光"
+            Ctl(Of Button)(frm, "Button1").PerformClick()
+            Dim grid As DevExpress.XtraGrid.GridControl = Ctl(Of DevExpress.XtraGrid.GridControl)(frm, "GridControl1")
             Dim view As DevExpress.XtraGrid.Views.Grid.GridView = CType(grid.MainView, DevExpress.XtraGrid.Views.Grid.GridView)
             Assert.Equal(22, view.RowCount)
 
             list.SelectedIndex = list.Items.IndexOf("第一章 法规(选择题)")
-            Find(Of Button)(frm, "Button1").PerformClick()
+            Ctl(Of Button)(frm, "Button1").PerformClick()
             Assert.Equal(11, view.RowCount)
             Assert.Equal("题目1：示例选择题，关于灯光，哪一项是对的？", view.GetRowCellValue(0, view.Columns(2)))
 
-            closer.Start()
-            Raise(grid, "OnDoubleClick", EventArgs.Empty)
+            Answer(Of FrmShowAns)(Sub() Raise(grid, "OnDoubleClick", EventArgs.Empty),
+                Sub(dlg)
+                    shown = Ctl(Of Label)(dlg, "LabQuestion").Text & "|" & Ctl(Of Label)(dlg, "LabAns").Text & "|" &
+                            CObj(Ctl(Of Control)(dlg, "Referrence")).Url.AbsolutePath
+                    dlg.Close()
+                End Sub)
             Assert.Equal("题目1：示例选择题，关于灯光，哪一项是对的？|__B__|" & Application.StartupPath & "/Pic1/e1.htm", shown)
         Finally
-            closer.Dispose()
             frm.Close()
         End Try
     End Sub

@@ -7,17 +7,8 @@ Imports DevExpress.XtraNavBar
 Public Class StartTests
     Inherits DbTest
 
-    Private Shared Function TmpPath() As String
-        Return CStr(GetType(Conn).Assembly.GetType("Driver.Net.ModPub", True).GetMethod("GetTmpPath").Invoke(Nothing, Nothing))
-    End Function
-
-    ' ModTest.UnZip runs rar from Application.StartupPath, which in a test is the test host's folder.
     Public Sub New()
-        Dim rar As String = Path.Combine(Application.StartupPath, "rar")
-        If Not File.Exists(rar) Then
-            Dim built As String = Path.Combine(Path.GetDirectoryName(Path.GetDirectoryName(TestDb.BuiltDatabase())), "rar")
-            Process.Start("cp", "-p """ & built & """ """ & rar & """").WaitForExit()
-        End If
+        TestDb.EnsureRar()
     End Sub
 
     <Fact>

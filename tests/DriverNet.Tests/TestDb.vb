@@ -1,5 +1,6 @@
 Imports System.Data.Common
 Imports System.IO
+Imports System.Linq
 Imports System.Reflection
 Imports Driver.Net
 
@@ -9,7 +10,7 @@ Imports Driver.Net
 ''' connection. ModTest is Friend, so its fields are reached by reflection.
 ''' </summary>
 Public Module TestDb
-    Private ReadOnly ModTest As Type = GetType(Conn).Assembly.GetType("Driver.Net.ModTest", True)
+    Public ReadOnly ModTest As Type = GetType(Conn).Assembly.GetType("Driver.Net.ModTest", True)
 
     Public ReadOnly Property Connection As DbConnection
         Get
@@ -26,6 +27,71 @@ Public Module TestDb
             ModTest.GetField("TopNum").SetValue(Nothing, value)
         End Set
     End Property
+
+    ''' <summary>ModPub.GetTmpPath(): the folder archives are unpacked into.</summary>
+    Public Function TmpPath() As String
+        Return CStr(GetType(Conn).Assembly.GetType("Driver.Net.ModPub", True).GetMethod("GetTmpPath").Invoke(Nothing, Nothing))
+    End Function
+
+    ''' <summary>ModTest.UnZip runs rar from Application.StartupPath, which in a test is the test host's folder.</summary>
+    Public Sub EnsureRar()
+        Dim rar As String = Path.Combine(Application.StartupPath, "rar")
+        If Not File.Exists(rar) Then
+            Dim built As String = Path.Combine(Path.GetDirectoryName(Path.GetDirectoryName(BuiltDatabase())), "rar")
+            Process.Start("cp", "-p """ & built & """ """ & rar & """").WaitForExit()
+        End If
+    End Sub
+
+    ''' <summary>A control of a form by name (the forms' controls are Friend).</summary>
+    Public Function Ctl(Of T As Control)(ByVal f As Control, ByVal name As String) As T
+        Return CType(f.Controls.Find(name, True)(0), T)
+    End Function
+
+    ''' <summary>
+    ''' Runs trigger, which shows a dialog modally, and lets reply act on that dialog once it is
+    ''' visible. A dialog still open after 20 s is closed so the test fails instead of hanging.
+    ''' </summary>
+    Public Sub Answer(ByVal isDialog As Func(Of Form, Boolean), ByVal trigger As Action, ByVal reply As Action(Of Form))
+        Dim replied As Boolean = False
+        Dim failed As Exception = Nothing
+        Dim started As DateTime = DateTime.Now
+        Dim tm As New Timer With {.Interval = 50}
+        Dim watchdog As New Timer With {.Interval = 1000}
+        AddHandler tm.Tick, Sub()
+                                Dim f As Form = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(x) x.Visible AndAlso isDialog(x))
+                                If f Is Nothing Then Return
+                                tm.Stop()
+                                replied = True
+                                Try
+                                    reply(f)
+                                Catch ex As Exception
+                                    failed = ex
+                                    f.Close()
+                                End Try
+                            End Sub
+        AddHandler watchdog.Tick, Sub()
+                                      If (DateTime.Now - started).TotalSeconds < 20 Then Return
+                                      watchdog.Stop()
+                                      For Each f As Form In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Modal).ToList()
+                                          If failed Is Nothing Then failed = New TimeoutException(f.GetType().Name & " was left open")
+                                          f.Close()
+                                      Next
+                                  End Sub
+        tm.Start()
+        watchdog.Start()
+        Try
+            trigger()
+        Finally
+            tm.Dispose()
+            watchdog.Dispose()
+        End Try
+        If failed IsNot Nothing Then Throw New Exception("Answering the dialog failed", failed)
+        Assert.True(replied, "the dialog never showed")
+    End Sub
+
+    Public Sub Answer(Of T As Form)(ByVal trigger As Action, ByVal reply As Action(Of T))
+        Answer(Function(f) TypeOf f Is T, trigger, Sub(f) reply(CType(f, T)))
+    End Sub
 
     Public Function BuiltDatabase() As String
         Dim dir As String = Path.GetDirectoryName(New Uri(GetType(Conn).Assembly.CodeBase).LocalPath)

@@ -12,7 +12,6 @@ Public Class VideoRegTests
 
     Private Const InstallKey As String = "HKEY_LOCAL_MACHINE\SOFTWARE\DrvNet\1.0"
     Private Const RegKey As String = "HKEY_LOCAL_MACHINE\SOFTWARE\DrvNet\Reg"
-    Private Shared ReadOnly ModTest As Type = GetType(Conn).Assembly.GetType("Driver.Net.ModTest", True)
 
     Public Sub New()
         ' CDRomPath keeps what an earlier search found; each test starts with none.
