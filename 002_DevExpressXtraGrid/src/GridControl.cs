@@ -92,8 +92,8 @@ namespace DevExpress.XtraGrid {
 			groupPanel.Visible = gridView != null && gridView.OptionsView.ShowGroupPanel;
 			if(groupPanel.Visible) {
 				groupPanel.Text = !string.IsNullOrEmpty(gridView.GroupPanelText) ? gridView.GroupPanelText : "Drag a column header here to group by that column";
-				groupPanel.BackColor = gridView.Appearance.GroupPanel.Options.UseBackColor ? gridView.Appearance.GroupPanel.BackColor : SystemColors.ControlDark;
-				groupPanel.ForeColor = gridView.Appearance.GroupPanel.Options.UseForeColor ? gridView.Appearance.GroupPanel.ForeColor : SystemColors.ControlLightLight;
+				groupPanel.BackColor = gridView.Appearance.GroupPanel.GetBackColor(SystemColors.ControlDark);
+				groupPanel.ForeColor = gridView.Appearance.GroupPanel.GetForeColor(SystemColors.ControlLightLight);
 			}
 			display.Sync();
 			autoFilterRow.Sync(gridView);

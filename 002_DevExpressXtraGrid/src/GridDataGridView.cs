@@ -110,13 +110,13 @@ namespace DevExpress.XtraGrid {
 			SetRowStyle(RowsDefaultCellStyle, view.OptionsView.EnableAppearanceEvenRow ? appearance.EvenRow : null, back, fore);
 			SetRowStyle(AlternatingRowsDefaultCellStyle, view.OptionsView.EnableAppearanceOddRow ? appearance.OddRow : null, back, fore);
 			AppearanceObject header = appearance.HeaderPanel;
-			ColumnHeadersDefaultCellStyle.BackColor = header.Options.UseBackColor ? header.BackColor : SystemColors.Control;
-			ColumnHeadersDefaultCellStyle.ForeColor = header.Options.UseForeColor ? header.ForeColor : SystemColors.WindowText;
+			ColumnHeadersDefaultCellStyle.BackColor = header.GetBackColor(SystemColors.Control);
+			ColumnHeadersDefaultCellStyle.ForeColor = header.GetForeColor(SystemColors.WindowText);
 			if(header.Options.UseFont) ColumnHeadersDefaultCellStyle.Font = header.Font;
 		}
 		static void SetRowStyle(DataGridViewCellStyle style, AppearanceObject appearance, Color back, Color fore) {
-			style.BackColor = appearance != null && appearance.Options.UseBackColor ? appearance.BackColor : back;
-			style.ForeColor = appearance != null && appearance.Options.UseForeColor ? appearance.ForeColor : fore;
+			style.BackColor = appearance != null ? appearance.GetBackColor(back) : back;
+			style.ForeColor = appearance != null ? appearance.GetForeColor(fore) : fore;
 		}
 		void SyncCurrentCell(ColumnView view) {
 			int row = view == null ? BaseView.InvalidRowHandle : view.FocusedRowHandle;
@@ -148,13 +148,13 @@ namespace DevExpress.XtraGrid {
 			if(view == null || e.RowIndex != view.FocusedRowHandle) return;
 			if(e.ColumnIndex == CurrentCellAddress.X) {
 				AppearanceObject cell = view.Appearance.FocusedCell;
-				e.CellStyle.SelectionBackColor = cell.Options.UseBackColor ? cell.BackColor : e.CellStyle.BackColor;
-				e.CellStyle.SelectionForeColor = cell.Options.UseForeColor ? cell.ForeColor : e.CellStyle.ForeColor;
+				e.CellStyle.SelectionBackColor = cell.GetBackColor(e.CellStyle.BackColor);
+				e.CellStyle.SelectionForeColor = cell.GetForeColor(e.CellStyle.ForeColor);
 				return;
 			}
 			AppearanceObject row = view.Appearance.FocusedRow;
-			e.CellStyle.BackColor = row.Options.UseBackColor ? row.BackColor : SystemColors.Highlight;
-			e.CellStyle.ForeColor = row.Options.UseForeColor ? row.ForeColor : SystemColors.HighlightText;
+			e.CellStyle.BackColor = row.GetBackColor(SystemColors.Highlight);
+			e.CellStyle.ForeColor = row.GetForeColor(SystemColors.HighlightText);
 		}
 		protected override void OnCellValueNeeded(DataGridViewCellValueEventArgs e) {
 			base.OnCellValueNeeded(e);

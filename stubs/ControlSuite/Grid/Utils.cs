@@ -87,12 +87,23 @@ namespace DevExpress.Utils
 		/// <summary>The colour in force: the set one, or the window colour when none is in use.</summary>
 		public Color GetBackColor()
 		{
-			return options.UseBackColor && !backColor.IsEmpty ? backColor : SystemColors.Window;
+			return GetBackColor(SystemColors.Window);
+		}
+
+		/// <summary>The set colour, or the given default when none is in use.</summary>
+		public Color GetBackColor(Color defaultColor)
+		{
+			return options.UseBackColor && !backColor.IsEmpty ? backColor : defaultColor;
 		}
 
 		public Color GetForeColor()
 		{
-			return options.UseForeColor && !foreColor.IsEmpty ? foreColor : SystemColors.WindowText;
+			return GetForeColor(SystemColors.WindowText);
+		}
+
+		public Color GetForeColor(Color defaultColor)
+		{
+			return options.UseForeColor && !foreColor.IsEmpty ? foreColor : defaultColor;
 		}
 
 		public Font GetFont()
