@@ -10,28 +10,9 @@ Imports DevExpress.XtraGrid.Views.Grid
 Public Class ExamTests
     Inherits DbTest
 
-    Private Failure As Exception
-
     ' What a key press reaches through KeyPreview: the form's KeyDown.
     Private Shared Sub Press(ByVal f As Form, ByVal key As Keys)
         GetType(Form).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, New Object() {New KeyEventArgs(key)})
-    End Sub
-
-    ' Runs act once the modal loop shows a T; a failure is kept for the test and closes the form.
-    Private Sub WhenShown(Of T As Form)(ByVal act As Action(Of T))
-        Dim tm As New Timer With {.Interval = 100}
-        AddHandler tm.Tick, Sub()
-                                Dim f As T = Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(x) x.Visible)
-                                If f Is Nothing Then Return
-                                tm.Stop()
-                                Try
-                                    act(f)
-                                Catch ex As Exception
-                                    If Failure Is Nothing Then Failure = ex
-                                    f.Close()
-                                End Try
-                            End Sub
-        tm.Start()
     End Sub
 
     Private Shared Function Shown(ByVal exam As FrmExam) As QAndA
@@ -57,7 +38,7 @@ Public Class ExamTests
 
         Dim wrong As New List(Of Long)
         Dim answerShown As Boolean = False
-        WhenShown(Of FrmExam)(
+        Answer(Of FrmExam)(Sub() Ctl(Of Button)(before, "BtStart").PerformClick(),
             Sub(exam)
                 ' 90 right (letters and digits by turns), 2 wrong, 8 left blank.
                 For slot As Integer = 0 To 99
@@ -73,31 +54,26 @@ Public Class ExamTests
                     Press(exam, Keys.Enter)
                 Next
                 Assert.Equal(92, Sheet(exam).Rows.Cast(Of DataRow)().Sum(Function(r) Enumerable.Range(1, 20).Count(Function(c) (r(c) & "").Length > 0)))
-                Ctl(Of Button)(exam, "Button1").PerformClick()
-            End Sub)
-        WhenShown(Of FrmExamResult)(
-            Sub(res)
-                WhenShown(Of FrmShowAns)(
-                    Sub(ans)
-                        Assert.Equal("答案提示", Ctl(Of Label)(ans, "LabTitle").Text)
-                        Assert.Equal(New QAndA(CInt(wrong(0)), 0).Question, Ctl(Of Label)(ans, "LabQuestion").Text)
-                        answerShown = True
-                        ans.Close()
+                Answer(Of FrmExamResult)(Sub() Ctl(Of Button)(exam, "Button1").PerformClick(),
+                    Sub(res)
+                        Try
+                            Assert.Equal("考试结果", Ctl(Of Label)(res, "LabTitle").Text)
+                            Assert.Equal("回答正确:90 回答错误:2 没有回答:8", Ctl(Of Label)(res, "LabMessage").Text)
+                            Assert.Equal("恭喜恭喜,你顺利通过理科考试!", Ctl(Of Label)(res, "Label1").Text)
+                            Dim grid As GridControl = Ctl(Of GridControl)(res, "GridControl1")
+                            Assert.Equal(wrong, CType(grid.DataSource, DataTable).Rows.Cast(Of DataRow)().Select(Function(r) CLng(r("OrigID"))))
+                            Answer(Of FrmShowAns)(Sub() GetType(Control).GetMethod("OnDoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(grid, New Object() {EventArgs.Empty}),
+                                Sub(ans)
+                                    Assert.Equal("答案提示", Ctl(Of Label)(ans, "LabTitle").Text)
+                                    Assert.Equal(New QAndA(CInt(wrong(0)), 0).Question, Ctl(Of Label)(ans, "LabQuestion").Text)
+                                    answerShown = True
+                                    ans.Close()
+                                End Sub)
+                        Finally
+                            res.Close()
+                        End Try
                     End Sub)
-                Try
-                    Assert.Equal("考试结果", Ctl(Of Label)(res, "LabTitle").Text)
-                    Assert.Equal("回答正确:90 回答错误:2 没有回答:8", Ctl(Of Label)(res, "LabMessage").Text)
-                    Assert.Equal("恭喜恭喜,你顺利通过理科考试!", Ctl(Of Label)(res, "Label1").Text)
-                    Dim grid As GridControl = Ctl(Of GridControl)(res, "GridControl1")
-                    Assert.Equal(wrong, CType(grid.DataSource, DataTable).Rows.Cast(Of DataRow)().Select(Function(r) CLng(r("OrigID"))))
-                    GetType(Control).GetMethod("OnDoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(grid, New Object() {EventArgs.Empty})
-                Finally
-                    res.Close()
-                End Try
             End Sub)
-
-        Ctl(Of Button)(before, "BtStart").PerformClick()
-        If Failure IsNot Nothing Then Throw New Exception("in a dialog", Failure)
         Assert.Empty(Application.OpenForms.OfType(Of FrmExam)())
         Assert.Equal(2, wrong.Count)
         Assert.True(answerShown)
@@ -134,9 +110,7 @@ Public Class ExamTests
             Assert.Equal("B", Sheet(exam).Rows(3)("O"))
         Finally
             ' Closing hands the paper in; the result dialog is closed as it opens.
-            WhenShown(Of FrmExamResult)(Sub(r) r.Close())
-            exam.Close()
+            Answer(Of FrmExamResult)(Sub() exam.Close(), Sub(r) r.Close())
         End Try
-        If Failure IsNot Nothing Then Throw Failure
     End Sub
 End Class
