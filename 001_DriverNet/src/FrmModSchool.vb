@@ -32,6 +32,11 @@ Public Class FrmModSchool
     Private Sub BtOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtOK.Click
         Dim msg As New ClsMessage
         msg.Parent = Me
+        ' Unregistered copies (TopNum not 0) may not change the school: its name decides registration.
+        If TopNum <> 0 Then
+            msg.Show("未注册版本不能进行设置和题库维护.", MsgBoxStyle.OkOnly, "提示", "")
+            Exit Sub
+        End If
         If TxtName.Text.Trim.Length = 0 Then
             msg.Show("学校名称不能为空!", MsgBoxStyle.OkOnly, "驾校信息", "")
             Exit Sub

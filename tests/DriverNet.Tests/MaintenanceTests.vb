@@ -37,11 +37,11 @@ Public Class MaintenanceTests
         Return frm
     End Function
 
-    ''' <summary>Clicks a FrmManage button while unregistered and returns the refusal shown.</summary>
-    Private Shared Function Refusal(ByVal manage As FrmManage, ByVal button As String) As String
+    ''' <summary>Clicks a form's button while unregistered and returns the refusal shown.</summary>
+    Private Shared Function Refusal(ByVal frm As Form, ByVal button As String) As String
         Assert.Equal(100, TestDb.TopNum)
         Dim text As String = Nothing
-        Answer(Of FrmMessage)(Sub() Click(manage, button),
+        Answer(Of FrmMessage)(Sub() Click(frm, button),
             Sub(msg)
                 text = Ctl(Of TextBox)(msg, "TxtMessage").Text
                 Click(msg, "BtOK")
@@ -186,6 +186,7 @@ Public Class MaintenanceTests
             File.Copy(Path.Combine(Path.GetDirectoryName(Path.GetDirectoryName(TestDb.BuiltDatabase())), "rar"), rar)
             Process.Start("chmod", "+x """ & rar & """").WaitForExit()
         End If
+        TestDb.TopNum = 0
         Dim fr As New Mainfrm
         fr.SchoolInfo = New School(False)
         Try
@@ -215,6 +216,23 @@ Public Class MaintenanceTests
         Finally
             fr.Dispose()
         End Try
+    End Sub
+
+    <Fact>
+    Public Sub ModSchool_RefusedWhileUnregistered_LeavesTheSchoolRow()
+        TestDb.EnsureRar()
+        Dim before As Object() = TestDb.Rows("select * from School")(0).ItemArray
+        Dim text As String = Nothing
+        Dim frm As New FrmModSchool
+        Answer(Of FrmModSchool)(Sub() frm.ShowDialog(),
+            Sub(f)
+                Ctl(Of TextBox)(f, "TxtTel").Text = "010-1234567"
+                text = Refusal(f, "BtOK")
+                Click(f, "BtClose")
+            End Sub)
+        frm.Dispose()
+        Assert.Equal("未注册版本不能进行设置和题库维护.", text)
+        Assert.Equal(before, TestDb.Rows("select * from School")(0).ItemArray)
     End Sub
 
     <Fact>
