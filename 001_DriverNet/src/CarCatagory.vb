@@ -461,9 +461,9 @@ Public Class CarCatagory
         Dim tempSetting As New Setting(1)
         If tempSetting.Setvalue = "1" Then
             If TemSqlStr.Length = 0 Then
-                TemSqlStr = TemSqlStr + " where QA.Exercise=1"
+                TemSqlStr = TemSqlStr + " where Exercise=1"
             Else
-                TemSqlStr = TemSqlStr + " and  QA.Exercise=1"
+                TemSqlStr = TemSqlStr + " and  Exercise=1"
             End If
         End If
         SqlStr = SqlStr & TemSqlStr & " order by NoID "

@@ -1,5 +1,6 @@
 Imports System.Data.Common
 Imports System.IO
+Imports System.Linq
 Imports Driver.Net
 
 ' The program's data classes on a copy of data/driver.mdb, through the OleDb stand-in over SQLite.
@@ -32,6 +33,32 @@ Public Class QuestionPoolTests
         Assert.Equal(count, c.ProblemCount_Begin)
         Assert.Equal(firstId, c.GetNextProblem())
         Assert.Equal(firstId, New CarCatagory().GetFrom())
+    End Sub
+
+    <Fact>
+    Public Sub Problem_WithSetting1_QueuesOnlyTheChaptersMarkedForPractice()
+        TestDb.TopNum = 0
+        ' As FrmSeting saves its chapter list: only 第二章 信号(选择题), ID 2, stays ticked.
+        For Each dr As DataRow In New Chapter().GetSomeOneDataTable().Rows
+            Call New Chapter().SetExercise(dr("ID"), dr("ID") = 2)
+        Next
+        Dim marked As List(Of Integer) = TestDb.Rows("select ID from SQA5 where Chapter=2 and Verdict=1 order by ID").Cast(Of DataRow)().Select(Function(r) CInt(r(0))).ToList()
+        For Each setting As Integer In {1, 0}
+            Call New Setting().WriteSetValue(1, setting)
+            For Each random As Boolean In {True, False}
+                Dim c As New CarCatagory
+                c.Problem(random, False)
+                If setting = 0 Then
+                    Assert.Equal(120, c.ProblemCount_Begin)
+                    Continue For
+                End If
+                Dim queued As New List(Of Integer)
+                For i As Integer = 1 To c.ProblemCount_Begin
+                    queued.Add(c.GetNextProblem())
+                Next
+                Assert.Equal(marked, queued.OrderBy(Function(x) x))
+            Next
+        Next
     End Sub
 
     <Fact>
