@@ -44,7 +44,7 @@ Public Class ExamTests
                 For slot As Integer = 0 To 99
                     Assert.Equal("【第" & (slot + 1) & "题】", Ctl(Of Label)(exam, "LabIndex").Text)
                     Dim qa As QAndA = Shown(exam)
-                    Dim ans As Integer = CInt(TestDb.Rows("select Ans from QA where ID=" & qa.Id)(0)(0))
+                    Dim ans As Integer = CInt(TestDb.Rows("select Ans from QA where ID=?", qa.Id)(0)(0))
                     If slot < 90 Then
                         Press(exam, CType(If(slot Mod 2 = 0, Keys.A, Keys.D1) + ans - 1, Keys))
                     ElseIf slot < 92 Then

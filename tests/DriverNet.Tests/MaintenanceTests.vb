@@ -180,12 +180,6 @@ Public Class MaintenanceTests
 
     <Fact>
     Public Sub ModSchool_SavesTheSchoolRow_AndOpensAgainFromTheNavigationBar()
-        ' New School unpacks its archive with rar from Application.StartupPath (the test host's folder).
-        Dim rar As String = Path.Combine(Application.StartupPath, "rar")
-        If Not File.Exists(rar) Then
-            File.Copy(Path.Combine(Path.GetDirectoryName(Path.GetDirectoryName(TestDb.BuiltDatabase())), "rar"), rar)
-            Process.Start("chmod", "+x """ & rar & """").WaitForExit()
-        End If
         TestDb.TopNum = 0
         Dim fr As New Mainfrm
         fr.SchoolInfo = New School(False)
@@ -220,7 +214,6 @@ Public Class MaintenanceTests
 
     <Fact>
     Public Sub ModSchool_RefusedWhileUnregistered_LeavesTheSchoolRow()
-        TestDb.EnsureRar()
         Dim before As Object() = TestDb.Rows("select * from School")(0).ItemArray
         Dim text As String = Nothing
         Dim frm As New FrmModSchool

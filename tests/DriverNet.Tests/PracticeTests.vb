@@ -8,11 +8,6 @@ Imports Driver.Net
 Public Class PracticeTests
     Inherits DbTest
 
-    ' Study pages unpack through ModTest.UnZip.
-    Public Sub New()
-        TestDb.EnsureRar()
-    End Sub
-
     Private Shared Sub Raise(ByVal target As Control, ByVal method As String, ByVal e As EventArgs)
         GetType(Control).GetMethod(method, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(target, {e})
     End Sub

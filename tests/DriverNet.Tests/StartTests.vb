@@ -7,10 +7,6 @@ Imports DevExpress.XtraNavBar
 Public Class StartTests
     Inherits DbTest
 
-    Public Sub New()
-        TestDb.EnsureRar()
-    End Sub
-
     <Fact>
     Public Sub School_UnpacksItsInfoArchiveIntoTheTempFolder()
         Dim page As String = TmpPath() & New School(False).InfoName
@@ -37,7 +33,7 @@ Public Class StartTests
             Assert.Equal(groups.Count, nav.Groups.Count)
             For g As Integer = 0 To groups.Count - 1
                 Assert.Equal(CStr(groups(g)("Caption")), nav.Groups(g).Caption)
-                Dim items As DataRowCollection = TestDb.Rows("select * from Category where parent=" & groups(g)("ID") & " order by [Index]")
+                Dim items As DataRowCollection = TestDb.Rows("select * from Category where parent=? order by [Index]", groups(g)("ID"))
                 Assert.Equal(items.Count, nav.Groups(g).ItemLinks.Count)
                 For i As Integer = 0 To items.Count - 1
                     Assert.Equal(CStr(items(i)("Caption")), nav.Groups(g).ItemLinks(i).Item.Caption)

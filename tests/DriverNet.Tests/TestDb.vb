@@ -33,13 +33,17 @@ Public Module TestDb
         Return CStr(GetType(Conn).Assembly.GetType("Driver.Net.ModPub", True).GetMethod("GetTmpPath").Invoke(Nothing, Nothing))
     End Function
 
-    ''' <summary>ModTest.UnZip runs rar from Application.StartupPath, which in a test is the test host's folder.</summary>
-    Public Sub EnsureRar()
+    ''' <summary>
+    ''' ModTest.UnZip runs rar from Application.StartupPath, which in a test is the test host's folder:
+    ''' the built stand-in is copied there before the first database test.
+    ''' </summary>
+    Private Sub EnsureRar()
         Dim rar As String = Path.Combine(Application.StartupPath, "rar")
-        If Not File.Exists(rar) Then
-            Dim built As String = Path.Combine(Path.GetDirectoryName(Path.GetDirectoryName(BuiltDatabase())), "rar")
-            Process.Start("cp", "-p """ & built & """ """ & rar & """").WaitForExit()
-        End If
+        If File.Exists(rar) Then Return
+        Dim built As String = Path.Combine(Path.GetDirectoryName(Path.GetDirectoryName(BuiltDatabase())), "rar")
+        Dim cp As Process = Process.Start("cp", "-p """ & built & """ """ & rar & """")
+        cp.WaitForExit()
+        If cp.ExitCode <> 0 Then Throw New IOException("cp " & built & " " & rar & " failed with " & cp.ExitCode)
     End Sub
 
     ''' <summary>A control of a form by name (the forms' controls are Friend).</summary>
@@ -98,8 +102,9 @@ Public Module TestDb
         Return Path.Combine(dir, "data", "driver.mdb")
     End Function
 
-    ''' <summary>Copies the database, opens g_Conn on the copy (path given Windows-style) and returns its folder.</summary>
+    ''' <summary>Puts rar in place, copies the database, opens g_Conn on the copy (path given Windows-style) and returns its folder.</summary>
     Public Function OpenCopy() As String
+        EnsureRar()
         Dim folder As String = Path.Combine(Path.GetTempPath(), "drvtest-" & Guid.NewGuid().ToString("N"))
         Directory.CreateDirectory(folder)
         Dim copy As String = Path.Combine(folder, "driver.mdb")
@@ -112,9 +117,20 @@ Public Module TestDb
         Return folder
     End Function
 
-    ''' <summary>Rows of a query, run through the program's own Conn.</summary>
-    Public Function Rows(ByVal sql As String) As DataRowCollection
-        Return New Conn("", "").GetDataTable(sql).Rows
+    ''' <summary>Rows of a query on the program's own connection; its ? marks take values, in order.</summary>
+    Public Function Rows(ByVal sql As String, ByVal ParamArray values() As Object) As DataRowCollection
+        Dim cmd As DbCommand = New Conn("", "").i.CreateCommand()
+        cmd.CommandText = sql
+        For Each value As Object In values
+            Dim p As DbParameter = cmd.CreateParameter()
+            p.Value = value
+            cmd.Parameters.Add(p)
+        Next
+        Dim table As New DataTable
+        Using reader As DbDataReader = cmd.ExecuteReader()
+            table.Load(reader)
+        End Using
+        Return table.Rows
     End Function
 End Module
 

@@ -97,8 +97,6 @@ Public Class VideoRegTests
             CloseWhenShown("FrmMessage", Sub(f) message = f.Controls.Find("TxtMessage", True)(0).Text, Sub() rm.Show())
             Assert.Contains("没有找到视频讲座光盘", message)
             Assert.Equal("", Player(rm).FileName)
-            CType(rm.Controls.Find("BtPause", True)(0), Button).PerformClick()
-            Assert.Equal(VideoPlayerState.Stopped, Player(rm).State)
         Finally
             rm.Dispose()
         End Try

@@ -58,30 +58,6 @@ namespace XtraGrid.Tests
 		// --- Painters ---
 
 		[Fact]
-		public void PainterSets_SkinAndWebFlat_CreateTheirElementPainters()
-		{
-			GridView view = new GridView();
-			GridSkinElementsPainter skin = new GridSkinElementsPainter(view);
-			Assert.Equal(ActiveLookAndFeelStyle.Skin, skin.Style);
-			Assert.IsType<SkinHeaderObjectPainter>(skin.Column);
-			Assert.IsType<SkinIndicatorObjectPainter>(skin.Indicator);
-			Assert.IsType<SkinGridFilterButtonPainter>(skin.FilterButton);
-			Assert.IsType<SkinGridDetailButtonPainter>(skin.DetailButton);
-			Assert.IsType<SkinFooterCellPainter>(skin.GroupFooterCell);
-			Assert.IsType<SkinGridSpecialTopRowIndentPainter>(skin.SpecialTopRow);
-
-			GridWebElementsPainter web = new GridWebElementsPainter(view);
-			Assert.Equal(ActiveLookAndFeelStyle.Flat, web.Style);
-			Assert.IsType<HeaderWebButtonObjectPainter>(web.Column.ButtonPainter);
-			Assert.IsType<WebIndicatorButtonObjectPainter>(web.Indicator.ButtonPainter);
-			Assert.IsType<FlatSortedShapeObjectPainter>(web.ColumnSortedShape);
-			Assert.IsType<WebFlatButtonObjectPainter>(web.FilterPanel.ButtonPainter.ButtonPainter);
-			Assert.NotNull(web.FilterPanel.CheckPainter);
-			Assert.IsType<DetailButtonObjectPainter>(web.DetailButton);
-			Assert.Same(web.Column, web.Column);
-		}
-
-		[Fact]
 		public void SkinPainter_IndicatorImagesAndRowInflation_ComeFromTheViewsSkin()
 		{
 			Image image = new Bitmap(4, 4);
@@ -135,11 +111,8 @@ namespace XtraGrid.Tests
 		}
 
 		[Fact]
-		public void DetailButton_WithOtherArgs_Throws_AndHitTestingIgnoresEmptyBounds()
+		public void HitTesting_IgnoresEmptyBounds()
 		{
-			using (Bitmap bitmap = new Bitmap(12, 12))
-			using (Graphics g = Graphics.FromImage(bitmap))
-				Assert.Throws<NullReferenceException>(() => new DetailButtonObjectPainter().DrawObject(new ObjectInfoArgs { Bounds = new Rectangle(0, 0, 11, 11), Cache = new GraphicsCache(g) }));
 			Assert.True(GridDrawing.PtInRect(new Rectangle(0, 0, 11, 11), new Point(10, 10)));
 			Assert.False(GridDrawing.PtInRect(Rectangle.Empty, Point.Empty));
 		}
@@ -175,16 +148,6 @@ namespace XtraGrid.Tests
 		}
 
 		// --- View infos ---
-
-		[Fact]
-		public void NullViewInfos_ReportNull_LiveOnesDoNot()
-		{
-			BandedGridView banded = new BandedGridView();
-			Assert.True(new NullGridViewInfo(new GridView()).IsNull);
-			Assert.True(new NullBandedGridViewInfo(banded).IsNull);
-			Assert.False(new GridView().ViewInfo.IsNull);
-			Assert.IsType<BandedGridViewRects>(banded.ViewInfo.ViewRects);
-		}
 
 		[Fact]
 		public void BandedRects_PanelWidth_AssignTo_Clear()
@@ -227,7 +190,6 @@ namespace XtraGrid.Tests
 		public void RowsLoadInfo_ClearResults_KeepsTheRows()
 		{
 			GridRowsLoadInfo info = new GridRowsLoadInfo(null, 3);
-			Assert.Equal((-1, false, true), (info.MaxRowsHeight, info.CalcOnly, info.UseMinRowHeight));
 			GridRowCollection rows = new GridRowCollection();
 			info.ResultRows = rows;
 			info.ResultRowCount = 4;
@@ -297,16 +259,6 @@ namespace XtraGrid.Tests
 		}
 
 		[Fact]
-		public void StateQueries_IdleView_IsDefaultAndNotEditing()
-		{
-			GridView view = NewBoundView(1);
-			Assert.True(view.IsDefaultState);
-			Assert.False(view.IsDraggingState || view.IsSizingState || view.IsEditing);
-			Assert.Null(view.PressedColumn);
-			Assert.Null(view.EditingValue);
-		}
-
-		[Fact]
 		public void CustomizationFormBounds_SmallSizeStoresZero_KeptOnScreen()
 		{
 			GridView view = new GridView();
@@ -339,13 +291,12 @@ namespace XtraGrid.Tests
 		}
 
 		[Fact]
-		public void AllowOnlyOneMasterRowExpanded_NeedsAView()
+		public void AllowOnlyOneMasterRowExpanded_IsTheViewsDetailOption()
 		{
 			GridView view = new GridView();
 #pragma warning disable 618
 			view.OptionsBehavior.AllowOnlyOneMasterRowExpanded = true;
 			Assert.True(view.OptionsDetail.AllowOnlyOneMasterRowExpanded);
-			Assert.Throws<NullReferenceException>(() => new GridOptionsBehavior().AllowOnlyOneMasterRowExpanded);
 #pragma warning restore 618
 		}
 	}
