@@ -12,7 +12,6 @@ Namespace Global.System.Data.OleDb
     ''' </summary>
     Public Class OleDbCommand
         Inherits DbCommand
-        Implements ICloneable
 
         Private mText As String = ""
         Private mTimeout As Integer = 30
@@ -26,18 +25,9 @@ Namespace Global.System.Data.OleDb
         Public Sub New()
         End Sub
 
-        Public Sub New(ByVal cmdText As String)
-            CommandText = cmdText
-        End Sub
-
         Public Sub New(ByVal cmdText As String, ByVal connection As OleDbConnection)
             CommandText = cmdText
             mConnection = connection
-        End Sub
-
-        Public Sub New(ByVal cmdText As String, ByVal connection As OleDbConnection, ByVal transaction As DbTransaction)
-            Me.New(cmdText, connection)
-            mTransaction = transaction
         End Sub
 
         Public Overrides Property CommandText As String
@@ -180,16 +170,6 @@ Namespace Global.System.Data.OleDb
             Return ExecuteReader(behavior)
         End Function
 
-        Public Function Clone() As Object Implements ICloneable.Clone
-            Dim c As New OleDbCommand(mText, mConnection, mTransaction)
-            c.mType = mType
-            c.mTimeout = mTimeout
-            For Each p As OleDbParameter In mParameters
-                c.mParameters.Add(p.Clone())
-            Next
-            Return c
-        End Function
-
         ''' <summary>
         ''' The SQLite command for this one: the rewritten text, the open SQLite connection, and one
         ''' unnamed parameter for each of ours, in order (SQLite fills '?' marks by position).
@@ -225,12 +205,10 @@ Namespace Global.System.Data.OleDb
     ''' <summary>A value for one '?' of a command.</summary>
     Public NotInheritable Class OleDbParameter
         Inherits DbParameter
-        Implements ICloneable
 
         Private mName As String = ""
         Private mValue As Object
         Private mDbType As DbType = DbType.String
-        Private mOleDbType As OleDbType = OleDbType.VarWChar
         Private mDirection As ParameterDirection = ParameterDirection.Input
         Private mNullable As Boolean
         Private mSize As Integer
@@ -244,21 +222,6 @@ Namespace Global.System.Data.OleDb
         Public Sub New(ByVal name As String, ByVal value As Object)
             ParameterName = name
             mValue = value
-        End Sub
-
-        Public Sub New(ByVal name As String, ByVal dataType As OleDbType)
-            ParameterName = name
-            OleDbType = dataType
-        End Sub
-
-        Public Sub New(ByVal name As String, ByVal dataType As OleDbType, ByVal size As Integer)
-            Me.New(name, dataType)
-            mSize = size
-        End Sub
-
-        Public Sub New(ByVal name As String, ByVal dataType As OleDbType, ByVal size As Integer, ByVal sourceColumn As String)
-            Me.New(name, dataType, size)
-            Me.SourceColumn = sourceColumn
         End Sub
 
         Public Overrides Property ParameterName As String
@@ -289,19 +252,8 @@ Namespace Global.System.Data.OleDb
             End Set
         End Property
 
-        ''' <summary>Recorded only, as <see cref="DbType"/>.</summary>
-        Public Property OleDbType As OleDbType
-            Get
-                Return mOleDbType
-            End Get
-            Set(ByVal value As OleDbType)
-                mOleDbType = value
-            End Set
-        End Property
-
         Public Overrides Sub ResetDbType()
             mDbType = DbType.String
-            mOleDbType = OleDbType.VarWChar
         End Sub
 
         Public Overrides Property Direction As ParameterDirection
@@ -358,10 +310,6 @@ Namespace Global.System.Data.OleDb
             End Set
         End Property
 
-        Public Function Clone() As Object Implements ICloneable.Clone
-            Return MemberwiseClone()
-        End Function
-
         Public Overrides Function ToString() As String
             Return mName
         End Function
@@ -382,18 +330,6 @@ Namespace Global.System.Data.OleDb
         Public Overloads Overrides Function Add(ByVal value As Object) As Integer
             Add(CType(value, OleDbParameter))
             Return mList.Count - 1
-        End Function
-
-        Public Overloads Function Add(ByVal parameterName As String, ByVal dataType As OleDbType) As OleDbParameter
-            Return Add(New OleDbParameter(parameterName, dataType))
-        End Function
-
-        Public Overloads Function Add(ByVal parameterName As String, ByVal dataType As OleDbType, ByVal size As Integer) As OleDbParameter
-            Return Add(New OleDbParameter(parameterName, dataType, size))
-        End Function
-
-        Public Overloads Function Add(ByVal parameterName As String, ByVal dataType As OleDbType, ByVal size As Integer, ByVal sourceColumn As String) As OleDbParameter
-            Return Add(New OleDbParameter(parameterName, dataType, size, sourceColumn))
         End Function
 
         Public Function AddWithValue(ByVal parameterName As String, ByVal value As Object) As OleDbParameter
@@ -502,46 +438,5 @@ Namespace Global.System.Data.OleDb
             mList(IndexOrThrow(parameterName)) = CType(value, OleDbParameter)
         End Sub
     End Class
-
-    ''' <summary>The OLE DB data type names a parameter may be given (recorded only).</summary>
-    Public Enum OleDbType
-        Empty = 0
-        SmallInt = 2
-        [Integer] = 3
-        [Single] = 4
-        [Double] = 5
-        Currency = 6
-        [Date] = 7
-        BSTR = 8
-        IDispatch = 9
-        [Error] = 10
-        [Boolean] = 11
-        [Variant] = 12
-        IUnknown = 13
-        [Decimal] = 14
-        TinyInt = 16
-        UnsignedTinyInt = 17
-        UnsignedSmallInt = 18
-        UnsignedInt = 19
-        BigInt = 20
-        UnsignedBigInt = 21
-        Filetime = 64
-        Guid = 72
-        Binary = 128
-        [Char] = 129
-        WChar = 130
-        Numeric = 131
-        DBDate = 133
-        DBTime = 134
-        DBTimeStamp = 135
-        PropVariant = 138
-        VarNumeric = 139
-        VarChar = 200
-        LongVarChar = 201
-        VarWChar = 202
-        LongVarWChar = 203
-        VarBinary = 204
-        LongVarBinary = 205
-    End Enum
 
 End Namespace

@@ -12,16 +12,11 @@ Namespace Global.System.Data.OleDb
     ''' </summary>
     Public Class OleDbConnection
         Inherits DbConnection
-        Implements ICloneable
 
         Private mConnectionString As String = ""
         Private mInner As SqliteConnection
 
         Public Sub New()
-        End Sub
-
-        Public Sub New(ByVal connectionString As String)
-            Me.ConnectionString = connectionString
         End Sub
 
         Public Overrides Property ConnectionString As String
@@ -40,13 +35,6 @@ Namespace Global.System.Data.OleDb
         Public Overrides ReadOnly Property DataSource As String
             Get
                 Return Item("Data Source").Trim(""""c, "'"c).Trim().Replace("\"c, "/"c)
-            End Get
-        End Property
-
-        ''' <summary>The named provider (only reported; SQLite serves whatever it names).</summary>
-        Public ReadOnly Property Provider As String
-            Get
-                Return Item("Provider")
             End Get
         End Property
 
@@ -142,10 +130,6 @@ Namespace Global.System.Data.OleDb
         Protected Overrides Function BeginDbTransaction(ByVal isolationLevel As IsolationLevel) As DbTransaction
             If mInner Is Nothing Then Throw New InvalidOperationException("The connection is closed.")
             Return mInner.BeginTransaction(If(isolationLevel = IsolationLevel.Unspecified, IsolationLevel.Serializable, isolationLevel))
-        End Function
-
-        Public Function Clone() As Object Implements ICloneable.Clone
-            Return New OleDbConnection(mConnectionString)
         End Function
 
         Protected Overrides Sub Dispose(ByVal disposing As Boolean)

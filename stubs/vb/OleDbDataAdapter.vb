@@ -21,42 +21,10 @@ Namespace Global.System.Data.OleDb
         Public Sub New()
         End Sub
 
-        Public Sub New(ByVal selectCommand As OleDbCommand)
-            Me.SelectCommand = selectCommand
-        End Sub
-
-        Public Sub New(ByVal selectCommandText As String, ByVal selectConnection As OleDbConnection)
-            SelectCommand = New OleDbCommand(selectCommandText, selectConnection)
-        End Sub
-
         Public Property SelectCommand As OleDbCommand
         Public Property InsertCommand As OleDbCommand
         Public Property UpdateCommand As OleDbCommand
         Public Property DeleteCommand As OleDbCommand
-
-        Public Property MissingSchemaAction As MissingSchemaAction
-            Get
-                Return mInner.MissingSchemaAction
-            End Get
-            Set(ByVal value As MissingSchemaAction)
-                mInner.MissingSchemaAction = value
-            End Set
-        End Property
-
-        Public Property AcceptChangesDuringFill As Boolean
-            Get
-                Return mInner.AcceptChangesDuringFill
-            End Get
-            Set(ByVal value As Boolean)
-                mInner.AcceptChangesDuringFill = value
-            End Set
-        End Property
-
-        Public ReadOnly Property TableMappings As DataTableMappingCollection
-            Get
-                Return mInner.TableMappings
-            End Get
-        End Property
 
         Friend ReadOnly Property Inner As SqliteDataAdapter
             Get
@@ -73,39 +41,14 @@ Namespace Global.System.Data.OleDb
             End Set
         End Property
 
-        ''' <summary>Adds (or refreshes) table "Table" of the data set; returns the number of rows read.</summary>
-        Public Function Fill(ByVal dataSet As DataSet) As Integer
-            Return Run(Function() mInner.Fill(dataSet))
-        End Function
-
         ''' <summary>Adds (or refreshes) the named table of the data set; returns the number of rows read.</summary>
         Public Function Fill(ByVal dataSet As DataSet, ByVal srcTable As String) As Integer
             Return Run(Function() mInner.Fill(dataSet, srcTable))
         End Function
 
-        Public Function Fill(ByVal dataTable As DataTable) As Integer
-            Return Run(Function() mInner.Fill(dataTable))
-        End Function
-
-        Public Function FillSchema(ByVal dataSet As DataSet, ByVal schemaType As SchemaType, ByVal srcTable As String) As DataTable()
-            Return Run(Function() mInner.FillSchema(dataSet, schemaType, srcTable))
-        End Function
-
         ''' <summary>Writes the given rows (inserted, changed, deleted); returns the rows affected.</summary>
         Public Function Update(ByVal dataRows() As DataRow) As Integer
             Return Run(Function() mInner.Update(dataRows))
-        End Function
-
-        Public Function Update(ByVal dataSet As DataSet) As Integer
-            Return Run(Function() mInner.Update(dataSet))
-        End Function
-
-        Public Function Update(ByVal dataSet As DataSet, ByVal srcTable As String) As Integer
-            Return Run(Function() mInner.Update(dataSet, srcTable))
-        End Function
-
-        Public Function Update(ByVal dataTable As DataTable) As Integer
-            Return Run(Function() mInner.Update(dataTable))
         End Function
 
         ''' <summary>Hands our commands to the SQLite adapter as they stand now, then runs the work.</summary>
@@ -178,33 +121,6 @@ Namespace Global.System.Data.OleDb
                     value.Builder = Me
                     mInner.DataAdapter = value.Inner
                 End If
-            End Set
-        End Property
-
-        Public Property QuotePrefix As String
-            Get
-                Return mInner.QuotePrefix
-            End Get
-            Set(ByVal value As String)
-                mInner.QuotePrefix = value
-            End Set
-        End Property
-
-        Public Property QuoteSuffix As String
-            Get
-                Return mInner.QuoteSuffix
-            End Get
-            Set(ByVal value As String)
-                mInner.QuoteSuffix = value
-            End Set
-        End Property
-
-        Public Property ConflictOption As ConflictOption
-            Get
-                Return mInner.ConflictOption
-            End Get
-            Set(ByVal value As ConflictOption)
-                mInner.ConflictOption = value
             End Set
         End Property
 

@@ -18,7 +18,6 @@ Namespace Global.System.Windows.Forms
 
         Private ReadOnly m_View As TextBox
         Private m_Url As Uri
-        Private m_Source As String = ""
         Private m_Title As String = ""
         Private m_PageText As String = ""
         Private m_PrintRest As String = ""
@@ -46,15 +45,10 @@ Namespace Global.System.Windows.Forms
             m_View.Bounds = Me.ClientRectangle
         End Sub
 
-        Public Event DocumentCompleted As WebBrowserDocumentCompletedEventHandler
-
         ' Designer properties of the real control; held, nothing depends on them here.
         <DefaultValue(True)> Public Property AllowWebBrowserDrop As Boolean = True
-        <DefaultValue(True)> Public Property AllowNavigation As Boolean = True
         <DefaultValue(True)> Public Property IsWebBrowserContextMenuEnabled As Boolean = True
         <DefaultValue(True)> Public Property WebBrowserShortcutsEnabled As Boolean = True
-        <DefaultValue(False)> Public Property ScriptErrorsSuppressed As Boolean
-        <DefaultValue(True)> Public Property ScrollBarsEnabled As Boolean = True
 
         ''' <summary>The address shown; setting it navigates there (an empty address clears the page).</summary>
         <Bindable(True), DefaultValue(GetType(Uri), Nothing)>
@@ -73,36 +67,6 @@ Namespace Global.System.Windows.Forms
             End Set
         End Property
 
-        ''' <summary>The page source as read (setting it shows that html).</summary>
-        <Browsable(False)>
-        Public Property DocumentText As String
-            Get
-                Return m_Source
-            End Get
-            Set(ByVal value As String)
-                ShowHtml(If(value, ""), New Uri("about:blank"))
-            End Set
-        End Property
-
-        <Browsable(False)>
-        Public ReadOnly Property DocumentTitle As String
-            Get
-                Return m_Title
-            End Get
-        End Property
-
-        ''' <summary>The text shown for the page (what ShowPrintPreviewDialog prints).</summary>
-        <Browsable(False)>
-        Public ReadOnly Property PageText As String
-            Get
-                Return m_PageText
-            End Get
-        End Property
-
-        Public Sub Navigate(ByVal url As Uri)
-            Me.Url = url
-        End Sub
-
         ''' <summary>
         ''' Shows the page at urlString: "" or about:blank clears it; an http, https or ftp address
         ''' is shown as such; anything else is a local file (file: URI or path, backslashes allowed).
@@ -110,7 +74,6 @@ Namespace Global.System.Windows.Forms
         Public Sub Navigate(ByVal urlString As String)
             Dim address As String = If(urlString, "").Trim()
             If address.Length = 0 OrElse address.Equals("about:blank", StringComparison.OrdinalIgnoreCase) Then
-                m_Source = ""
                 m_Title = ""
                 ShowText("", New Uri("about:blank"))
                 Return
@@ -119,7 +82,6 @@ Namespace Global.System.Windows.Forms
             Dim web As Uri = Nothing
             If Uri.TryCreate(address, UriKind.Absolute, web) AndAlso
                (web.Scheme = Uri.UriSchemeHttp OrElse web.Scheme = Uri.UriSchemeHttps OrElse web.Scheme = Uri.UriSchemeFtp) Then
-                m_Source = ""
                 m_Title = address
                 ShowText(address, web)
                 Return
@@ -140,7 +102,6 @@ Namespace Global.System.Windows.Forms
                 fileUri = New Uri("about:blank")
             End If
             If found Is Nothing Then
-                m_Source = ""
                 m_Title = ""
                 ShowText("找不到网页：" & address, fileUri)
                 Return
@@ -150,7 +111,6 @@ Namespace Global.System.Windows.Forms
             Try
                 bytes = File.ReadAllBytes(found)
             Catch ex As Exception When TypeOf ex Is IOException OrElse TypeOf ex Is UnauthorizedAccessException
-                m_Source = ""
                 m_Title = ""
                 ShowText("无法打开网页：" & address & vbLf & ex.Message, fileUri)
                 Return
@@ -161,7 +121,6 @@ Namespace Global.System.Windows.Forms
                Regex.IsMatch(source, "<\s*(html|body|head|p|br|div|table)\b", RegexOptions.IgnoreCase) Then
                 ShowHtml(source, fileUri)
             Else
-                m_Source = source
                 m_Title = IO.Path.GetFileName(found)
                 ShowText(source, fileUri)
             End If
@@ -268,7 +227,6 @@ Namespace Global.System.Windows.Forms
         End Function
 
         Private Sub ShowHtml(ByVal html As String, ByVal address As Uri)
-            m_Source = html
             Dim t As Match = Regex.Match(html, "<title[^>]*>(.*?)</title>", RegexOptions.IgnoreCase Or RegexOptions.Singleline)
             m_Title = If(t.Success, Net.WebUtility.HtmlDecode(t.Groups(1).Value).Trim(), "")
             ShowText(HtmlToText(html), address)
@@ -280,7 +238,6 @@ Namespace Global.System.Windows.Forms
             m_View.Lines = text.Replace(vbCrLf, vbLf).Replace(vbCr, vbLf).Split(ChrW(10))
             m_View.SelectionStart = 0
             m_View.SelectionLength = 0
-            RaiseEvent DocumentCompleted(Me, New WebBrowserDocumentCompletedEventArgs(address))
         End Sub
 
         ''' <summary>

@@ -21,12 +21,12 @@ Public Class PracticeTests
             frm.Show()
             Dim list As ComboBox = Ctl(Of ComboBox)(frm, "CmbList")
             Assert.Equal({"第一节 出车前检查", "第二节 起步与停车"}, list.Items.Cast(Of String)())
-            Dim page As Object = Ctl(Of Control)(frm, "WebBrowser1") ' the WebBrowser stand-in, late bound: its name is ambiguous here
-            Assert.Contains("看轮胎", page.PageText)
+            Dim page As Control = Ctl(Of Control)(frm, "WebBrowser1").Controls(0) ' the text box that shows the page
+            Assert.Contains("看轮胎", page.Text)
 
             list.SelectedIndex = 1
             Assert.True(File.Exists(tmp & "tips2.htm"))
-            Assert.Equal("起步与停车" & vbLf & vbLf & "起步前看后视镜，停车后拉好手刹。", page.PageText)
+            Assert.Equal("起步与停车" & vbLf & vbLf & "起步前看后视镜，停车后拉好手刹。", page.Text)
         Finally
             frm.Close()
         End Try

@@ -82,19 +82,9 @@ namespace DevExpress.Utils.Drawing
 		}
 	}
 
-	/// <summary>A flat web-style button: control colour fill with a dark outline, a light one while disabled.</summary>
+	/// <summary>The flat web-style button painter that the web and skin painter sets hand on.</summary>
 	public class WebFlatButtonObjectPainter : ObjectPainter
 	{
-		public override Rectangle CalcObjectMinBounds(ObjectInfoArgs e)
-		{
-			return new Rectangle(0, 0, 4, 4);
-		}
-
-		public override void DrawObject(ObjectInfoArgs e)
-		{
-			e.Cache.Paint.FillRectangle(e.Graphics, SystemBrushes.Control, e.Bounds);
-			e.Cache.Paint.DrawRectangle(e.Graphics, e.State == ObjectState.Disabled ? SystemPens.ControlLight : SystemPens.ControlDark, e.Bounds);
-		}
 	}
 
 	public class HeaderWebButtonObjectPainter : WebFlatButtonObjectPainter
@@ -110,7 +100,7 @@ namespace DevExpress.Utils.Drawing
 	{
 	}
 
-	/// <summary>Draws a column header through the button painter it wraps.</summary>
+	/// <summary>The column header painter, holding the button painter it was made with.</summary>
 	public class HeaderObjectPainter : ObjectPainter
 	{
 		public HeaderObjectPainter(ObjectPainter buttonPainter)
@@ -119,19 +109,9 @@ namespace DevExpress.Utils.Drawing
 		}
 
 		public ObjectPainter ButtonPainter { get; private set; }
-
-		public override Rectangle CalcObjectMinBounds(ObjectInfoArgs e)
-		{
-			return ButtonPainter.CalcObjectMinBounds(e);
-		}
-
-		public override void DrawObject(ObjectInfoArgs e)
-		{
-			ButtonPainter.DrawObject(e);
-		}
 	}
 
-	/// <summary>Draws the row indicator through the button painter it wraps.</summary>
+	/// <summary>The row indicator painter, holding the button painter it was made with.</summary>
 	public class IndicatorObjectPainter : ObjectPainter
 	{
 		public IndicatorObjectPainter(ObjectPainter buttonPainter)
@@ -140,16 +120,6 @@ namespace DevExpress.Utils.Drawing
 		}
 
 		public ObjectPainter ButtonPainter { get; private set; }
-
-		public override Rectangle CalcObjectMinBounds(ObjectInfoArgs e)
-		{
-			return ButtonPainter.CalcObjectMinBounds(e);
-		}
-
-		public override void DrawObject(ObjectInfoArgs e)
-		{
-			ButtonPainter.DrawObject(e);
-		}
 	}
 
 	public class GridGroupPanelPainter : ObjectPainter
@@ -219,7 +189,7 @@ namespace DevExpress.Utils.Drawing
 
 namespace DevExpress.XtraEditors.Drawing
 {
-	/// <summary>Draws an editor button through the button painter it wraps.</summary>
+	/// <summary>An editor button painter, holding the button painter it was made with.</summary>
 	public class EditorButtonPainter : ObjectPainter
 	{
 		public EditorButtonPainter(ObjectPainter buttonPainter)
@@ -228,19 +198,9 @@ namespace DevExpress.XtraEditors.Drawing
 		}
 
 		public ObjectPainter ButtonPainter { get; private set; }
-
-		public override Rectangle CalcObjectMinBounds(ObjectInfoArgs e)
-		{
-			return ButtonPainter.CalcObjectMinBounds(e);
-		}
-
-		public override void DrawObject(ObjectInfoArgs e)
-		{
-			ButtonPainter.DrawObject(e);
-		}
 	}
 
-	/// <summary>Draws a column's filter button through an editor button painter.</summary>
+	/// <summary>A column's filter button painter, made with an editor button painter.</summary>
 	public class GridFilterButtonPainter : EditorButtonPainter
 	{
 		public GridFilterButtonPainter(EditorButtonPainter buttonPainter) : base(buttonPainter)
@@ -248,18 +208,9 @@ namespace DevExpress.XtraEditors.Drawing
 		}
 	}
 
-	/// <summary>Draws an unchecked check box, greyed while disabled.</summary>
+	/// <summary>The check box painter of the filter panel.</summary>
 	public class CheckObjectPainter : ObjectPainter
 	{
-		public override Rectangle CalcObjectMinBounds(ObjectInfoArgs e)
-		{
-			return new Rectangle(0, 0, 13, 13);
-		}
-
-		public override void DrawObject(ObjectInfoArgs e)
-		{
-			ControlPaint.DrawCheckBox(e.Graphics, e.Bounds, e.State == ObjectState.Disabled ? ButtonState.Inactive : ButtonState.Normal);
-		}
 	}
 
 	/// <summary>Gives the check box painter for a look and feel (null: the default look).</summary>
