@@ -1,5 +1,4 @@
 ' Stand-in for the Jet OLE DB provider (System.Data.OleDb): the data adapter and command builder, handing Fill and Update to Mono.Data.Sqlite's.
-Imports System.Collections.Generic
 Imports System.ComponentModel
 Imports System.Data.Common
 Imports Mono.Data.Sqlite
@@ -8,8 +7,8 @@ Namespace Global.System.Data.OleDb
 
     ''' <summary>
     ''' Fills tables from its <see cref="SelectCommand"/> and writes changed rows back, through a
-    ''' SQLite data adapter underneath. Rows are written by the commands set here or, for those
-    ''' left unset, by the ones an attached <see cref="OleDbCommandBuilder"/> derives.
+    ''' SQLite data adapter underneath. Rows are written by the commands that an attached
+    ''' <see cref="OleDbCommandBuilder"/> derives.
     ''' </summary>
     Public NotInheritable Class OleDbDataAdapter
         Inherits Component
@@ -22,9 +21,6 @@ Namespace Global.System.Data.OleDb
         End Sub
 
         Public Property SelectCommand As OleDbCommand
-        Public Property InsertCommand As OleDbCommand
-        Public Property UpdateCommand As OleDbCommand
-        Public Property DeleteCommand As OleDbCommand
 
         Friend ReadOnly Property Inner As SqliteDataAdapter
             Get
@@ -51,38 +47,23 @@ Namespace Global.System.Data.OleDb
             Return Run(Function() mInner.Update(dataRows))
         End Function
 
-        ''' <summary>Hands our commands to the SQLite adapter as they stand now, then runs the work.</summary>
+        ''' <summary>Hands our select command to the SQLite adapter as it stands now, then runs the work.</summary>
         Private Function Run(Of T)(ByVal work As Func(Of T)) As T
             If SelectCommand IsNot Nothing Then
                 Dim sql As String = SelectCommand.CommandText
                 If mBuilder IsNot Nothing AndAlso mSelectSql IsNot Nothing AndAlso mSelectSql <> sql Then mBuilder.RefreshSchema()
                 mSelectSql = sql
             End If
-            Dim made As New List(Of SqliteCommand)
+            Dim c As SqliteCommand = If(SelectCommand Is Nothing, Nothing, SelectCommand.CreateSqlite())
             Try
-                mInner.SelectCommand = Sqlite(SelectCommand, made)
-                mInner.InsertCommand = Sqlite(InsertCommand, made)
-                mInner.UpdateCommand = Sqlite(UpdateCommand, made)
-                mInner.DeleteCommand = Sqlite(DeleteCommand, made)
+                mInner.SelectCommand = c
                 Return work()
             Catch ex As SqliteException
                 Throw New OleDbException(ex.Message, ex)
             Finally
                 mInner.SelectCommand = Nothing
-                mInner.InsertCommand = Nothing
-                mInner.UpdateCommand = Nothing
-                mInner.DeleteCommand = Nothing
-                For Each c As SqliteCommand In made
-                    c.Dispose()
-                Next
+                If c IsNot Nothing Then c.Dispose()
             End Try
-        End Function
-
-        Private Shared Function Sqlite(ByVal command As OleDbCommand, ByVal made As List(Of SqliteCommand)) As SqliteCommand
-            If command Is Nothing Then Return Nothing
-            Dim c As SqliteCommand = command.CreateSqlite()
-            made.Add(c)
-            Return c
         End Function
 
         Protected Overrides Sub Dispose(ByVal disposing As Boolean)

@@ -100,26 +100,20 @@ namespace DevExpress.Utils.Drawing
 	{
 	}
 
-	/// <summary>The column header painter, holding the button painter it was made with.</summary>
+	/// <summary>The column header painter, made with the button painter of its painter set.</summary>
 	public class HeaderObjectPainter : ObjectPainter
 	{
 		public HeaderObjectPainter(ObjectPainter buttonPainter)
 		{
-			ButtonPainter = buttonPainter;
 		}
-
-		public ObjectPainter ButtonPainter { get; private set; }
 	}
 
-	/// <summary>The row indicator painter, holding the button painter it was made with.</summary>
+	/// <summary>The row indicator painter, made with the button painter of its painter set.</summary>
 	public class IndicatorObjectPainter : ObjectPainter
 	{
 		public IndicatorObjectPainter(ObjectPainter buttonPainter)
 		{
-			ButtonPainter = buttonPainter;
 		}
-
-		public ObjectPainter ButtonPainter { get; private set; }
 	}
 
 	public class GridGroupPanelPainter : ObjectPainter
@@ -189,15 +183,12 @@ namespace DevExpress.Utils.Drawing
 
 namespace DevExpress.XtraEditors.Drawing
 {
-	/// <summary>An editor button painter, holding the button painter it was made with.</summary>
+	/// <summary>An editor button painter, made with the button painter of its painter set.</summary>
 	public class EditorButtonPainter : ObjectPainter
 	{
 		public EditorButtonPainter(ObjectPainter buttonPainter)
 		{
-			ButtonPainter = buttonPainter;
 		}
-
-		public ObjectPainter ButtonPainter { get; private set; }
 	}
 
 	/// <summary>A column's filter button painter, made with an editor button painter.</summary>
