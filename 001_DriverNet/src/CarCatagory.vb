@@ -488,11 +488,11 @@ Public Class CarCatagory
                 ' Resumes sequential practice: IDs at or above the saved position are queued
                 ' first, then the lower ones. For example, with saved position 40 and IDs 1 to
                 ' 100, the queue holds 40 to 100 and then 1 to 39.
-                SqlStrBeforIntTopIdentity = " Select * from SQA" & MyCarCatagoryID & TemSqlStr & " where [ID]>=" & IntTopIdentity
-                SqlStrAfterIntTopIdentity = " Select * from SQA" & MyCarCatagoryID & TemSqlStr & " where [ID]<" & IntTopIdentity
+                SqlStrBeforIntTopIdentity = " Select * from SQA" & MyCarCatagoryID & TemSqlStr & " where [ID]>=" & IntTopIdentity & " order by [ID]"
+                SqlStrAfterIntTopIdentity = " Select * from SQA" & MyCarCatagoryID & TemSqlStr & " where [ID]<" & IntTopIdentity & " order by [ID]"
             Else
-                SqlStrBeforIntTopIdentity = " Select * from SQA" & MyCarCatagoryID & TemSqlStr & " and [ID]>=" & IntTopIdentity
-                SqlStrAfterIntTopIdentity = " Select * from SQA" & MyCarCatagoryID & TemSqlStr & " and [ID]<" & IntTopIdentity
+                SqlStrBeforIntTopIdentity = " Select * from SQA" & MyCarCatagoryID & TemSqlStr & " and [ID]>=" & IntTopIdentity & " order by [ID]"
+                SqlStrAfterIntTopIdentity = " Select * from SQA" & MyCarCatagoryID & TemSqlStr & " and [ID]<" & IntTopIdentity & " order by [ID]"
             End If
 
 

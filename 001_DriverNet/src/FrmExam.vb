@@ -78,6 +78,12 @@ Partial Public Class FrmExam
             Case Keys.Enter, Keys.OemPeriod, Keys.Oemplus '下一题
                 GetNext()
 
+            Case Keys.Home
+                GetFirst()
+
+            Case Keys.End
+                GetLast()
+
             Case Else
 
         End Select
@@ -161,9 +167,11 @@ Partial Public Class FrmExam
             LabAnsB.Visible = False
             LabAnsC.Visible = False
             PictureBox1.Visible = False
+            ' Nothing is shown now, so the next question is loaded again even if it was shown before.
+            m_MyCurProblem = I
             MsgBox("未找到指定的试题!", MsgBoxStyle.Information, "提示")
             Exit Sub
-        Else
+        ElseIf I <> MyCurproperblem Then
             LabQuestion.Visible = True
             LabA.Visible = True
             LabB.Visible = True
@@ -174,7 +182,7 @@ Partial Public Class FrmExam
             PictureBox1.Visible = True
         End If
         ' Refocusing the current cell does not reload the question, so the answer shown in LabAns
-        ' is kept.
+        ' is kept, and so are the labels that were hidden for it.
         If I = MyCurproperblem Then
             Exit Sub
         End If

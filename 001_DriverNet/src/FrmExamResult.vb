@@ -23,6 +23,11 @@ Public Class FrmExamResult
         FrmRefresh()
         t.Start()
     End Sub
+
+    Private Sub FrmExamResult_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+        ' A closed form re-reads nothing; showing it again starts the timer in Load.
+        t.Stop()
+    End Sub
     Private Sub FrmRefresh()
         Dim c As New CarCatagory
         Dim table As DataTable = c.ReadExamResult

@@ -67,9 +67,9 @@ Public Class FrmModStudy
         If m.AffectedNum = 0 Then
             MsgBox("添加错误!" & vbCrLf & m.ErrDescription)
         Else
-            ' The content file is deleted only after the database reports affected rows. On
-            ' failure the file stays.
-            System.IO.File.Delete(st.Content)
+            ' The content file is deleted only after the database reports affected rows, and only
+            ' when it is a temporary copy; a picked file, or a failure, leaves it.
+            If st.Content <> "" AndAlso st.Content.StartsWith(GetTmpPath()) Then System.IO.File.Delete(st.Content)
             MsgBox("添加成功")
         End If
     End Sub
@@ -129,9 +129,11 @@ Public Class FrmModStudy
 
 
     ''' <summary>
-    ''' This edits the entry held in st, so an entry must have been shown or added first.
+    ''' This edits the entry held in st, so an entry must have been shown or added first; without
+    ''' one nothing happens.
     ''' </summary>
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
+        If st Is Nothing Then Exit Sub
         st.Caption = TxtCaption.Text
         st.Category = TxtCategory.Text
         st.Parent = TxtParent.Text
@@ -149,7 +151,7 @@ Public Class FrmModStudy
         If m.AffectedNum = 0 Then
             MsgBox("修改错误!" & vbCrLf & m.ErrDescription)
         Else
-            System.IO.File.Delete(st.Content)
+            If st.Content <> "" AndAlso st.Content.StartsWith(GetTmpPath()) Then System.IO.File.Delete(st.Content)
             MsgBox("修改成功")
         End If
     End Sub
@@ -192,11 +194,11 @@ Public Class FrmModStudy
         Dim finfo As New System.IO.FileInfo(TxtContent.Text)
 
         '判断是否Study;
-        If TxtType.Text = 0 Then
+        If IsNumeric(TxtType.Text) AndAlso TxtType.Text = 0 Then
             ' Swaps the picked file's name for Study.rar, e.g. C:\a\x.rar becomes C:\a\Study.rar.
-            ' Every match of the name in the path is replaced. The new text raises TextChanged
-            ' again, but a second swap leaves the text unchanged.
-            TxtContent.Text = TxtContent.Text.Replace(finfo.Name, "Study.rar")
+            ' Only the name is replaced, not the folders. The new text raises TextChanged again,
+            ' but a second swap leaves the text unchanged.
+            TxtContent.Text = System.IO.Path.Combine(finfo.DirectoryName, "Study.rar")
         Else
         End If
 

@@ -209,9 +209,12 @@ Public Class FrmQAndA
         End If
 
         ' This reverses the encoding above. For example, an ID of -3 gives chapter 3 and verdict
-        ' -1, and an ID of 5 gives chapter 5 and verdict 1.
-        QA.Chapter = Math.Abs(CmbListID(Me.CmbList.SelectedIndex))
-        QA.Verdict = IIf(CmbListID(Me.CmbList.SelectedIndex) > 0, 1, -1)
+        ' -1, and an ID of 5 gives chapter 5 and verdict 1. With nothing selected the question
+        ' keeps the chapter and verdict it has.
+        If Me.CmbList.SelectedIndex >= 0 Then
+            QA.Chapter = Math.Abs(CmbListID(Me.CmbList.SelectedIndex))
+            QA.Verdict = IIf(CmbListID(Me.CmbList.SelectedIndex) > 0, 1, -1)
+        End If
 
         If Me.AnsA.Checked Then
             QA.Ans = 1

@@ -92,7 +92,7 @@ Public Class FrmSeting
         End If
 
         ' Int truncates, so an entry of 60.9 counts as 60.
-        If Int(TxtSet4.Text) < 2 Or Int(TxtSet4.Text) > 60 Then
+        If Int(TxtSet4.Text) < 3 Or Int(TxtSet4.Text) > 60 Then
             MsgBox("时间间隔必须在3-60之间", vbInformation, "提示")
             Exit Sub
         End If

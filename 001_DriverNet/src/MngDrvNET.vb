@@ -143,12 +143,16 @@ Public Class School
         Dim objTmpFileStm As FileStream
         Dim bt() As Byte
 
-        ' Infodata must name an existing file, because FileMode.Open throws otherwise.
-        objTmpFileStm = New FileStream(Infodata, FileMode.Open)
-        ' The array is sized to the file length, so a 1024-byte file gives indices 0 to 1023.
-        ReDim bt(objTmpFileStm.Length - 1)
-        objTmpFileStm.Read(bt, 0, objTmpFileStm.Length)
-        objTmpFileStm.Close()
+        ' Infodata, when set, must name an existing file, because FileMode.Open throws otherwise.
+        ' Without it (the page was already unpacked, or no archive is stored) the stored archive
+        ' is kept.
+        If Infodata IsNot Nothing Then
+            objTmpFileStm = New FileStream(Infodata, FileMode.Open)
+            ' The array is sized to the file length, so a 1024-byte file gives indices 0 to 1023.
+            ReDim bt(objTmpFileStm.Length - 1)
+            objTmpFileStm.Read(bt, 0, objTmpFileStm.Length)
+            objTmpFileStm.Close()
+        End If
 
         ' Only the first row is updated; School is read as holding a single record.
         dt.Rows(0)("Name") = Name
@@ -156,7 +160,7 @@ Public Class School
         dt.Rows(0)("Tel") = Tel
         dt.Rows(0)("Fax") = Fax
         dt.Rows(0)("InfoName") = InfoName
-        dt.Rows(0)("Infodata") = bt
+        If bt IsNot Nothing Then dt.Rows(0)("Infodata") = bt
 
         ' Only rows whose state is ModifiedCurrent are passed, so an unchanged row sends no
         ' UPDATE.
@@ -262,9 +266,9 @@ Public Class School
     End Sub
 
     Sub New(ByVal blUnZip As Boolean)
-        ' Any call with an argument reuses an already unpacked file; the parameterless constructor
-        ' always unpacks again.
-        NewUnZip(True)
+        ' True reuses an already unpacked file; False, like the parameterless constructor, always
+        ' unpacks again.
+        NewUnZip(blUnZip)
     End Sub
 
     Private Function GetUID() As String

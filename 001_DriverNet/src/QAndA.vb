@@ -278,8 +278,8 @@ Public Class QAndA
         mdst = New DataSet
 
         mComm.Connection = MyMDB.objConn
-        ' Only the schema matters here. The one fetched row gives NewRow the QA columns and
-        ' lets the command builder derive the INSERT.
+        ' Only the schema matters here. The fetch gives NewRow the QA columns, with or without a
+        ' row, and lets the command builder derive the INSERT.
         mComm.CommandText = "select top 1  * from QA "
         mComm.CommandType = CommandType.Text
 
@@ -295,8 +295,9 @@ Public Class QAndA
         AddHandler dtb1.RowChanged, AddressOf Row_Changed
         Dim mresults() As DataRow
 
-        ' If QA holds no row yet, nothing is inserted and 0 records affected is returned.
-        If dtb1.Rows.Count = 0 Then
+        ' Without the QA columns nothing is inserted and 0 records affected is returned. An empty
+        ' QA still gives its columns, so the first question goes in.
+        If dtb1.Columns.Count = 0 Then
             Return New CMyErr(Err, 0)
         End If
 
@@ -328,10 +329,11 @@ Public Class QAndA
 
         mrw("BMP") = Bmp
 
-        mrw("Chapter") = Chapter
+        ' With no chapter picked (the chapter list is empty) Chapter and Verdict stay null.
+        If Chapter IsNot Nothing Then mrw("Chapter") = Chapter
         mrw("Type") = Type
 
-        mrw("Verdict") = Verdict
+        If Verdict IsNot Nothing Then mrw("Verdict") = Verdict
         mrw("Explain") = Explain
         ' A new question always starts with FirstRight 0 and Exercise 1, whatever the
         ' properties hold.

@@ -208,8 +208,9 @@ Public Class Study
     End Property
 
     ''' <summary>
-    ''' Content must hold the path of an existing file. Its bytes are stored in the Content column,
-    ''' and FileStream throws if the file is missing.
+    ''' Content, when set, must hold the path of an existing file. Its bytes are stored in the
+    ''' Content column, and FileStream throws if the file is missing. Without Content the column
+    ''' stays empty.
     ''' </summary>
     Public Function AddItem() As CMyErr
         Dim cnn As New Conn(GetUID, GetPsw)
@@ -242,20 +243,22 @@ Public Class Study
         Dim tb As DataTable = ds.Tables(0)
         AddHandler tb.RowChanged, AddressOf Row_Changed
 
-        ' With an empty Category table, this returns a count of 0 before the file is read, and
-        ' nothing is added.
-        If 0 = tb.Rows.Count Then
+        ' Without the Category columns this returns a count of 0 before the file is read, and
+        ' nothing is added. An empty table still has its columns, so the first item goes in.
+        If 0 = tb.Columns.Count Then
             Return New CMyErr(Err, 0)
         End If
 
         '在数据库中添加一个记录
         '覆盖处理存储的Content
         Dim mybyt() As Byte
-        Dim fs As New FileStream(Content, FileMode.Open)
-        ' The upper bound is Length - 1. A zero-length file gives an empty array.
-        ReDim mybyt(fs.Length - 1) ' 为字节数组创建缓冲区
-        fs.Read(mybyt, 0, fs.Length)
-        fs.Close()
+        If Content IsNot Nothing Then
+            Dim fs As New FileStream(Content, FileMode.Open)
+            ' The upper bound is Length - 1. A zero-length file gives an empty array.
+            ReDim mybyt(fs.Length - 1) ' 为字节数组创建缓冲区
+            fs.Read(mybyt, 0, fs.Length)
+            fs.Close()
+        End If
 
 
         '建立新的数据行
@@ -271,7 +274,7 @@ Public Class Study
         NewRow("Description") = Description
         NewRow("Disable") = Disable
         NewRow("Icon") = Icon
-        NewRow("Content") = mybyt
+        If mybyt IsNot Nothing Then NewRow("Content") = mybyt
         tb.Rows.Add(NewRow)
         ' Only the newly added row is passed to Update.
         Dim datarows() As DataRow = tb.Select(Nothing, Nothing, DataViewRowState.Added)
@@ -313,11 +316,14 @@ Public Class Study
         End If
 
         '覆盖处理存储的Content
+        ' Without Content (an entry loaded with none stored) the stored column is kept.
         Dim mybyt() As Byte
-        Dim fs As New FileStream(Content, FileMode.Open)
-        ReDim mybyt(fs.Length - 1) ' 为字节数组创建缓冲区
-        fs.Read(mybyt, 0, fs.Length)
-        fs.Close()
+        If Content IsNot Nothing Then
+            Dim fs As New FileStream(Content, FileMode.Open)
+            ReDim mybyt(fs.Length - 1) ' 为字节数组创建缓冲区
+            fs.Read(mybyt, 0, fs.Length)
+            fs.Close()
+        End If
 
         tb.Rows(0).Item("Caption") = Caption
         tb.Rows(0).Item("Category") = Category
@@ -330,7 +336,7 @@ Public Class Study
         tb.Rows(0).Item("Description") = Description
         tb.Rows(0).Item("Disable") = Disable
         tb.Rows(0).Item("Icon") = Icon
-        tb.Rows(0).Item("Content") = mybyt
+        If mybyt IsNot Nothing Then tb.Rows(0).Item("Content") = mybyt
         ' Only rows whose values actually changed are sent.
         Dim datarows() As DataRow = tb.Select(Nothing, Nothing, DataViewRowState.ModifiedCurrent)
         '进行修改

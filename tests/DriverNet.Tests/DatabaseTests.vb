@@ -136,6 +136,10 @@ Public Class SettingAndQuestionTests
         Assert.Equal(121, TestDb.Rows("select * from SQA5").Count)
         Assert.Equal(1, added.DelItem().AffectedNum)
         Assert.False(New QAndA(131, 1).Exist)
+        ' The first question goes into an empty bank as well.
+        TestDb.Rows("delete from QA")
+        Assert.Equal(1, q.AddItem().AffectedNum)
+        Assert.True(New QAndA(131, 1).Exist)
     End Sub
 
     <Fact>
@@ -228,6 +232,11 @@ Public Class SchoolAndStudyTests
         File.WriteAllText(Path.Combine(tmp, "school.htm"), "<html></html>")
         Dim s As New School(True)
         Assert.Equal("【才饮软件工作室】", s.Name)
+        ' Without an archive named, the stored one stays.
+        Dim stored As Byte() = CType(s.GetDataTable().Rows(0)("InfoData"), Byte())
+        s.Tel = "5678"
+        Assert.Equal(1, s.ModItem().AffectedNum)
+        Assert.Equal(stored, CType(s.GetDataTable().Rows(0)("InfoData"), Byte()))
         Dim archive As String = Path.Combine(Folder, "info.zip")
         File.WriteAllBytes(archive, New Byte() {80, 75, 5, 6})
         s.Name = "示例驾校"
@@ -268,5 +277,15 @@ Public Class SchoolAndStudyTests
         loaded.Content = page
         Assert.Equal(1, loaded.ModItem().AffectedNum)
         Assert.Equal("改过的栏目", New Study(2).GetChildDataTable().Rows(0)("Caption"))
+
+        ' Entries without content: one stored so is modified, and one is the first of an empty table.
+        Dim bare As New Study(20)
+        bare.Caption = "随机练习题"
+        Assert.Equal(1, bare.ModItem().AffectedNum)
+        Assert.True(IsDBNull(TestDb.Rows("select Content from Category where ID=20")(0)(0)))
+        TestDb.Rows("delete from Category")
+        st.Content = ""
+        Assert.Equal(1, st.AddItem().AffectedNum)
+        Assert.Equal("新栏目", TestDb.Rows("select Caption from Category")(0)(0))
     End Sub
 End Class

@@ -113,4 +113,34 @@ Public Class ExamTests
             Answer(Of FrmExamResult)(Sub() exam.Close(), Sub(r) r.Close())
         End Try
     End Sub
+
+    <Fact>
+    Public Sub SmallBank_EmptySlotThenBack_ShowsOnlyTheQuestionsOwnChoices()
+        ' One true/false question (A and B only): slot 2 finds none, and going back shows it again.
+        TestDb.Rows("delete from QA where ID<>3")
+        Dim cat As New CarCatagory
+        Assert.Equal(0, cat.Exam())
+        Dim exam As New FrmExam With {.FrmStudy = New Study(25), .FrmCarCatagory = cat}
+        exam.Show()
+        Try
+            Answer(Function(f) f.GetType().Name = "MessageBoxForm", Sub() Press(exam, Keys.Enter), Sub(f) f.Close())
+            Assert.False(Ctl(Of Label)(exam, "LabAnsA").Visible)
+            Press(exam, Keys.OemMinus)
+            Assert.Equal(3L, Shown(exam).Id)
+            Assert.Equal({True, True, False}, {"LabAnsA", "LabAnsB", "LabAnsC"}.Select(Function(n) Ctl(Of Label)(exam, n).Visible))
+        Finally
+            Answer(Of FrmExamResult)(Sub() exam.Close(), Sub(r) r.Close())
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Result_ClosedBeforeAHundredAreCounted_StopsReading()
+        ' ExamResult is still empty, so the result keeps re-reading until it is closed.
+        Dim res As New FrmExamResult
+        res.Show()
+        Dim t As Timer = CType(GetType(FrmExamResult).GetField("t", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(res), Timer)
+        Assert.True(t.Enabled)
+        res.Close()
+        Assert.False(t.Enabled)
+    End Sub
 End Class

@@ -153,6 +153,20 @@ Public Class MaintenanceTests
             Answer(Of FrmMessage)(Sub() Click(manage, "BtQADel"), Sub(msg) Click(msg, "BtYes"))
             Assert.False(New QAndA(131, 1).Exist)
             Assert.DoesNotContain(list.Items.Cast(Of ListViewItem)(), Function(i) i.Text = "131")
+
+            ' With no chapter to pick, a new question is saved without one.
+            TestDb.Rows("delete from Chapter")
+            Dim add As New FrmQAndA With {.QAID = -1}
+            Answer(Of FrmQAndA)(Sub() add.ShowDialog(),
+                Sub(qa)
+                    Ctl(Of TextBox)(qa, "TxtNoID").Text = "132"
+                    Ctl(Of TextBox)(qa, "TxtQuestion").Text = "题目132：没有章节的题。"
+                    Ctl(Of TextBox)(qa, "TxtA").Text = "甲"
+                    Ctl(Of TextBox)(qa, "TxtB").Text = "乙"
+                    Click(qa, "BtOK")
+                End Sub)
+            add.Dispose()
+            Assert.True(IsDBNull(TestDb.Rows("select Chapter from QA where NoID=132")(0)(0)))
         Finally
             manage.Dispose()
         End Try
@@ -235,6 +249,8 @@ Public Class MaintenanceTests
         Dim frm As New FrmModStudy
         Try
             frm.Show()
+            ' Modify before any entry is shown does nothing.
+            Click(frm, "Button2")
             Dim tree As TreeView = Ctl(Of TreeView)(frm, "Tvw")
             tree.SelectedNode = tree.Nodes(0).Nodes(0).Nodes(0)
             Assert.Equal("10", Ctl(Of TextBox)(frm, "TxtID").Text)
@@ -242,15 +258,26 @@ Public Class MaintenanceTests
             Answer(AddressOf IsMsgBox, Sub() Click(frm, "Button2"), Sub(f) f.Close())
             Assert.Equal("驾校介绍", New Study(10).Caption)
 
+            ' The page is picked while the type box is still empty; the picked file stays after the add.
             Ctl(Of TextBox)(frm, "TxtCaption").Text = "新栏目"
             Ctl(Of TextBox)(frm, "TxtParent").Text = "2"
             Ctl(Of TextBox)(frm, "TxtIndex").Text = "9"
+            Ctl(Of TextBox)(frm, "TxtType").Text = ""
             Ctl(Of TextBox)(frm, "TxtContent").Text = page
+            Ctl(Of TextBox)(frm, "TxtType").Text = "1"
             Ctl(Of TextBox)(frm, "TxtFileName").Text = "new.htm"
             Answer(AddressOf IsMsgBox, Sub() Click(frm, "Button1"), Sub(f) f.Close())
             Dim kids As DataTable = New Study(2).GetChildDataTable()
             Dim last As DataRow = kids.Rows(kids.Rows.Count - 1)
             Assert.Equal({"新栏目", "new.htm"}, {CStr(last("Caption")), CStr(last("FileName"))})
+            Assert.True(File.Exists(page))
+
+            ' An entry with no stored content (随机练习) is modified too.
+            tree.SelectedNode = tree.Nodes(0).Nodes(1).Nodes(0)
+            Assert.Equal("", Ctl(Of TextBox)(frm, "TxtContent").Text)
+            Ctl(Of TextBox)(frm, "TxtCaption").Text = "随机练习题"
+            Answer(AddressOf IsMsgBox, Sub() Click(frm, "Button2"), Sub(f) f.Close())
+            Assert.Equal("随机练习题", New Study(20).Caption)
 
             Click(frm, "Button5")
             Dim practice As TreeNode = tree.Nodes(0).Nodes(1)

@@ -95,19 +95,22 @@ namespace XtraGrid.Tests
 		static int Argb(Color c) => c.ToArgb();
 
 		[Fact]
-		public void DetailButton_PlusWhenCollapsed_MinusWhenExpanded_InsideItsBounds()
+		public void DetailButton_DarkPlusWhenCollapsed_MinusWhenExpanded_LightWhenDisabled()
 		{
 			Bitmap collapsed = DrawButton(false, true), expanded = DrawButton(true, true);
-			Assert.Equal(Argb(SystemColors.ControlLightLight), Argb(collapsed.GetPixel(10, 10)));
+			Assert.Equal(Argb(SystemColors.ControlDark), Argb(collapsed.GetPixel(10, 10)));
 			Assert.Equal(0, collapsed.GetPixel(11, 11).A);
-			Assert.Equal(Argb(SystemColors.ControlLight), Argb(collapsed.GetPixel(1, 1)));
-			Assert.Equal(Argb(SystemColors.ControlLightLight), Argb(collapsed.GetPixel(3, 5)));
-			Assert.Equal(Argb(SystemColors.ControlLightLight), Argb(collapsed.GetPixel(5, 3)));
-			Assert.Equal(Argb(SystemColors.ControlLightLight), Argb(expanded.GetPixel(7, 5)));
-			Assert.Equal(Argb(SystemColors.ControlLight), Argb(expanded.GetPixel(5, 3)));
+			Assert.Equal(Argb(SystemColors.ControlLightLight), Argb(collapsed.GetPixel(1, 1)));
+			Assert.Equal(Argb(SystemColors.ControlDarkDark), Argb(collapsed.GetPixel(3, 5)));
+			Assert.Equal(Argb(SystemColors.ControlDarkDark), Argb(collapsed.GetPixel(5, 3)));
+			Assert.Equal(Argb(SystemColors.ControlDarkDark), Argb(expanded.GetPixel(7, 5)));
+			Assert.Equal(Argb(SystemColors.ControlLightLight), Argb(expanded.GetPixel(5, 3)));
 			Bitmap disabled = DrawButton(false, false);
-			Assert.Equal(Argb(SystemColors.ControlDarkDark), Argb(disabled.GetPixel(5, 7)));
-			Assert.Equal(Argb(SystemColors.ControlDark), Argb(disabled.GetPixel(0, 0)));
+			Assert.Equal(Argb(SystemColors.ControlLightLight), Argb(disabled.GetPixel(5, 7)));
+			Assert.Equal(Argb(SystemColors.ControlLight), Argb(disabled.GetPixel(1, 1)));
+			Assert.Equal(Argb(SystemColors.ControlLightLight), Argb(disabled.GetPixel(0, 0)));
+			// The outlook button keeps the back brush it is given.
+			Assert.Same(Brushes.Red, new DrawOutlookButtonArgs(null, Rectangle.Empty, Brushes.Red, false, false).BackBrush);
 		}
 
 		[Fact]

@@ -96,7 +96,7 @@ namespace DevExpress.XtraGrid.Drawing {
 		}
 		public DrawOutlookButtonArgs(Graphics g, Rectangle rect, bool collapsed, Brush backBrush, Brush foreBrush) : this(g, rect, collapsed, false, false, backBrush, foreBrush) {
 		}
-		public DrawOutlookButtonArgs(Graphics g, Rectangle rect, Brush backBrush, bool collapsed, bool simpleStyle) : this(g, rect, collapsed, simpleStyle, false) {}
+		public DrawOutlookButtonArgs(Graphics g, Rectangle rect, Brush backBrush, bool collapsed, bool simpleStyle) : this(g, rect, collapsed, simpleStyle, false, backBrush, SystemBrushes.ControlText) {}
 		public DrawOutlookButtonArgs(Graphics g, Rectangle rect, bool collapsed, bool simpleStyle, bool disabled) : this(g, rect, collapsed, simpleStyle, disabled, SystemBrushes.Control, SystemBrushes.ControlText) {}
 		public DrawOutlookButtonArgs(Graphics g, Rectangle rect, bool collapsed, bool simpleStyle, bool disabled, Brush backBrush, Brush foreBrush) {
 			Graphics = g;
@@ -146,8 +146,8 @@ namespace DevExpress.XtraGrid.Drawing {
 			Rectangle r = e.Bounds;
 			Graphics g = e.Graphics;
 			Pen penNormal;
-			// Disabled buttons invert the look, with a dark sign on a light fill.
-			if(e.State != Utils.Drawing.ObjectState.Disabled) {
+			// Enabled buttons have a dark sign on a light fill; disabled ones are all light.
+			if(e.State == Utils.Drawing.ObjectState.Disabled) {
 				b = SystemBrushes.ControlLightLight;
 				bShadow = SystemBrushes.ControlLight;
 				penNormal = SystemPens.ControlLightLight;
