@@ -123,7 +123,7 @@ Public Class ExamTests
         Dim exam As New FrmExam With {.FrmStudy = New Study(25), .FrmCarCatagory = cat}
         exam.Show()
         Try
-            Answer(Function(f) f.GetType().Name = "MessageBoxForm", Sub() Press(exam, Keys.Enter), Sub(f) f.Close())
+            Answer(AddressOf IsMsgBox, Sub() Press(exam, Keys.Enter), Sub(f) f.Close())
             Assert.False(Ctl(Of Label)(exam, "LabAnsA").Visible)
             Press(exam, Keys.OemMinus)
             Assert.Equal(3L, Shown(exam).Id)

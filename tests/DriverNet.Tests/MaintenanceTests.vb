@@ -11,11 +11,6 @@ Imports DevExpress.XtraNavBar
 Public Class MaintenanceTests
     Inherits DbTest
 
-    ''' <summary>Mono's MsgBox window.</summary>
-    Private Shared Function IsMsgBox(ByVal f As Form) As Boolean
-        Return f.GetType().Name = "MessageBoxForm"
-    End Function
-
     Private Shared Sub Click(ByVal f As Control, ByVal name As String)
         Ctl(Of Button)(f, name).PerformClick()
     End Sub

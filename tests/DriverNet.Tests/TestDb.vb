@@ -46,6 +46,11 @@ Public Module TestDb
         If cp.ExitCode <> 0 Then Throw New IOException("cp " & built & " " & rar & " failed with " & cp.ExitCode)
     End Sub
 
+    ''' <summary>Mono's MsgBox window.</summary>
+    Public Function IsMsgBox(ByVal f As Form) As Boolean
+        Return f.GetType().Name = "MessageBoxForm"
+    End Function
+
     ''' <summary>A control of a form by name (the forms' controls are Friend).</summary>
     Public Function Ctl(Of T As Control)(ByVal f As Control, ByVal name As String) As T
         Return CType(f.Controls.Find(name, True)(0), T)
