@@ -4,7 +4,6 @@ Imports System.Data.OleDb
 ''' workgroup file with the user and password given to the constructor.
 ''' </summary>
 Public Class Conn
-    Private m_Conn2 As New OleDb.OleDbConnection
     Private mUID As String
     Private mPWD As String
     Public ReadOnly Property i() As OleDb.OleDbConnection
@@ -45,9 +44,7 @@ Public Class Conn
         Return ds
     End Function
     Function GetDataTable(ByVal strSQL) As DataTable
-        Dim dt As DataTable
-        dt = GetDataSet(strSQL).Tables(0)
-        Return dt
+        Return GetDataSet(strSQL).Tables(0)
     End Function
     Function ExecuteNonQuery(ByVal StrSQL As String) As Integer
         Dim cmd As New OleDbCommand
@@ -59,8 +56,6 @@ Public Class Conn
     End Function
     Function ExecuteReader(ByVal StrSQL As String) As OleDbDataReader
         Dim cmd As New OleDbCommand
-        Dim da As New OleDbDataAdapter
-        Dim ds As New DataSet
         cmd.Connection = i
         cmd.CommandText = StrSQL
         cmd.CommandType = CommandType.Text
@@ -75,8 +70,6 @@ Public Class Conn
     ''' </summary>
     Function ExecuteScalar(ByVal StrSQL As String)
         Dim cmd As New OleDbCommand
-        Dim da As New OleDbDataAdapter
-        Dim ds As New DataSet
         cmd.Connection = i
         cmd.CommandText = StrSQL
         cmd.CommandType = CommandType.Text

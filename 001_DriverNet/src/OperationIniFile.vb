@@ -20,9 +20,8 @@ Public Class OperationIniFile
     End Sub
 
     Public Sub DeleteSection(ByVal Section As String)
-        Dim lRet As Short
         ' A null key makes the API remove the whole section with all its keys.
-        lRet = WritePrivateProfileString(Section, vbNullString, "", File)
+        WritePrivateProfileString(Section, vbNullString, "", File)
     End Sub
 
     Public Sub SaveSetting(ByVal Section As String, ByVal Key As String, _
