@@ -170,7 +170,6 @@ Public Class School
     End Function
 
     Private Sub Row_Changed(ByVal sender As Object, ByVal e As DataRowChangeEventArgs)
-        Dim dt As DataTable = CType(sender, DataTable)
         Console.WriteLine("RowChanged " & e.Action.ToString() & vbTab & e.Row.ItemArray(0).ToString())
     End Sub
 

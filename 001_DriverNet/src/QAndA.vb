@@ -431,7 +431,6 @@ Public Class QAndA
     ''' Logs every row change to the console with the action and the value of the first column.
     ''' </summary>
     Private Sub Row_Changed(ByVal sender As Object, ByVal e As DataRowChangeEventArgs)
-        Dim t As DataTable = CType(sender, DataTable)
         Console.WriteLine("RowChanged " + e.Action.ToString + vbTab + _
         e.Row.ItemArray(0).ToString())
     End Sub

@@ -344,8 +344,6 @@ Public Class Study
         Return New CMyErr(Err, count)
     End Function
     Private Sub Row_Changed(ByVal sender As Object, ByVal e As System.Data.DataRowChangeEventArgs)
-        Dim t As DataTable = CType(sender, DataTable)
-
         ' Logs each row change with the value of the first column.
         Console.WriteLine("RowChanged " + e.Action.ToString + vbTab + e.Row.ItemArray(0).ToString())
     End Sub
