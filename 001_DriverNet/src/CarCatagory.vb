@@ -133,11 +133,7 @@ Public Class CarCatagory
 
 #Region "新方法"
     Public Function NewSQL() As String
-        Dim temsql As String
-
-        temsql = "select * from CarCatagory "
-
-        Return temsql
+        Return "select * from CarCatagory "
     End Function
     Public Function GetDataSet() As DataSet
         Return GetDataSet("select * from CarCatagory")
@@ -165,18 +161,10 @@ Public Class CarCatagory
         Return DS
     End Function
     Public Function GetDataTable() As DataTable
-        Dim tmpDataSet As DataSet
-        Dim DT As DataTable
-        tmpDataSet = GetDataSet()
-        DT = tmpDataSet.Tables(0)
-        Return DT
+        Return GetDataSet().Tables(0)
     End Function
     Public Function GetDataTable(ByVal strSQL) As DataTable
-        Dim tmpDataSet As DataSet
-        Dim DT As DataTable
-        tmpDataSet = GetDataSet(strSQL)
-        DT = tmpDataSet.Tables(0)
-        Return DT
+        Return GetDataSet(strSQL).Tables(0)
     End Function
 #End Region
 
@@ -247,10 +235,8 @@ Public Class CarCatagory
 
     Public Function GetAnsInut() As DataTable
         Dim Db As Conn
-        Dim DT As DataTable
         Db = New Conn(GetUID(), GetPsw())
-        DT = Db.GetDataTable("Select * from AnsInput")
-        Return DT
+        Return Db.GetDataTable("Select * from AnsInput")
     End Function
     Public Function WriteExamResult(ByVal Str() As String) As Boolean
         Dim I As Integer
@@ -662,14 +648,11 @@ Public Class CarCatagory
     Public Function GetFrom() As Integer
         Dim TempDT As DataTable
         Dim TempDR As DataRow
-        Dim TemGetFrom As Integer
 
         TempDT = GetDataTable("Select * from [From]")
         ' Throws if the From table has no rows. Only the first row is read.
         TempDR = TempDT.Rows(0)
-        TemGetFrom = TempDR("ID")
-
-        Return TemGetFrom
+        Return TempDR("ID")
     End Function
 
     Public Function SetFrom(ByVal InputID As Integer) As Boolean

@@ -151,27 +151,21 @@ Public Class Chapter
     End Function
 
     Function NewSQL() As String
-        Dim sql As String
-        sql = " select * from Chapter "
-        Return sql
+        Return " select * from Chapter "
     End Function
 
     Function GetDataSet() As DataSet
         Return gcn.GetDataSet("select * from Chapter")
     End Function
     Function GetDataTable() As DataTable
-        Dim dt As DataTable
-        dt = GetDataSet.Tables(0)
-        Return dt
+        Return GetDataSet.Tables(0)
     End Function
 
     ''' <summary>
     ''' The SQL text is passed through unchanged, and the first result table is returned.
     ''' </summary>
     Function GetDataTable(ByVal strSQL) As DataTable
-        Dim dt As DataTable
-        dt = gcn.GetDataSet(strSQL).Tables(0)
-        Return dt
+        Return gcn.GetDataSet(strSQL).Tables(0)
     End Function
 
     Function GetSomeOneDataSet() As DataSet

@@ -174,8 +174,7 @@ Public Class School
     End Sub
 
     Public Function NewSQL() As String
-        Dim Strsql As String = " select * from School "
-        Return Strsql
+        Return " select * from School "
     End Function
 
     Public Function GetDataSet() As DataSet
@@ -196,13 +195,11 @@ Public Class School
     End Function
 
     Public Function GetDataTable() As DataTable
-        Dim dt As DataTable = GetDataSet().Tables(0)
-        Return dt
+        Return GetDataSet().Tables(0)
     End Function
 
     Public Function GetDataTable(ByVal strSQL) As DataTable
-        Dim dt As DataTable = GetDataSet(CStr(strSQL)).Tables(0)
-        Return dt
+        Return GetDataSet(CStr(strSQL)).Tables(0)
     End Function
 
     Private Sub NewUnZip(ByVal blUnZip As Boolean)
@@ -365,8 +362,7 @@ Public Class Setting
     End Function
 
     Public Function NewSQL() As String
-        Dim Strsql As String = " select * from Setting "
-        Return Strsql
+        Return " select * from Setting "
     End Function
 
     Public Function GetDataSet() As DataSet
@@ -387,13 +383,11 @@ Public Class Setting
     End Function
 
     Public Function GetDataTable() As DataTable
-        Dim dt As DataTable = GetDataSet().Tables(0)
-        Return dt
+        Return GetDataSet().Tables(0)
     End Function
 
     Public Function GetDataTable(ByVal strSQL) As DataTable
-        Dim dt As DataTable = GetDataSet(CStr(strSQL)).Tables(0)
-        Return dt
+        Return GetDataSet(CStr(strSQL)).Tables(0)
     End Function
 
     Public Exist As Boolean

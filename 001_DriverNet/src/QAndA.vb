@@ -461,11 +461,9 @@ Public Class QAndA
         ' The inner joins drop any question whose Chapter or Verdict has no row in its lookup
         ' table. Such a question never appears in these lists, and GetNew leaves Exist False
         ' for it.
-        Dim Str1 As String = " SELECT QA.ID, QA.NoID, QA.Serial, QA.Question, QA.Ans1, QA.Ans2, QA.Ans3, QA.Ans, QA.bmp, QA.Pic, " & _
+        Return " SELECT QA.ID, QA.NoID, QA.Serial, QA.Question, QA.Ans1, QA.Ans2, QA.Ans3, QA.Ans, QA.bmp, QA.Pic, " & _
         "QA.Chapter, Chapter.Title as Chaptertitle, QA.Type, QA.Verdict, Verdict.Title as VerdictTitle, QA.Explain, QA.FirstRight, QA.Exercise " & _
     "FROM (Chapter INNER JOIN QA ON Chapter.Chapter = QA.Chapter) INNER JOIN Verdict ON QA.Verdict = Verdict.Verdict "
-
-        Return Str1
     End Function
 
     Public Function GetDataSetByChapter(ByVal IntChapter As Integer) As DataSet
@@ -618,15 +616,13 @@ Public Class QAndA
 
     End Function
     Public Function GetDataTable() As DataTable
-        Dim MyDataTable As DataTable = GetDataSet.Tables(0)
-        Return MyDataTable
+        Return GetDataSet.Tables(0)
     End Function
     ''' <summary>
     ''' strSQL has no declared type, so CStr converts whatever is passed.
     ''' </summary>
     Public Function GetDataTable(ByVal strSQL) As DataTable
-        Dim MyDataTable As DataTable = GetDataSet(CStr(strSQL)).Tables(0)
-        Return MyDataTable
+        Return GetDataSet(CStr(strSQL)).Tables(0)
     End Function
     Public Sub New()
 

@@ -355,8 +355,7 @@ Public Class Study
         End If
 
         ' CInt throws if the stored Parent exceeds the Int32 range.
-        Dim Res As New Study(CInt(Parent))
-        Return Res
+        Return New Study(CInt(Parent))
     End Function
     '找到所有子目录
     Public Function GetChildDataSet() As DataSet
@@ -366,17 +365,10 @@ Public Class Study
     End Function
     '找到所有子目录表
     Public Function GetChildDataTable() As DataTable
-        Dim ds As DataSet
-
-        ds = GetChildDataSet()
-
-        Dim square_table As DataTable
-        square_table = ds.Tables(0)
-        Return square_table
+        Return GetChildDataSet().Tables(0)
     End Function
     Public Function NewSQL() As String
-        Dim StrSQL As String = " select * from Category "
-        Return StrSQL
+        Return " select * from Category "
     End Function
     '找到所有目录
     Public Function GetALLDataSet() As DataSet
@@ -385,8 +377,7 @@ Public Class Study
     '找到所有目录
     Public Function GetAllDataTable() As DataTable
         '从数据库中获取所有目录表
-        Dim TopDirDt As DataTable = GetALLDataSet().Tables(0)
-        Return TopDirDt
+        Return GetALLDataSet().Tables(0)
     End Function
     '找到所有最上层目录
     Public Function GetTopStudyDataSet() As DataSet
@@ -396,8 +387,7 @@ Public Class Study
     End Function
     '找到所有最上层目录表
     Public Function GetTopStudyDataTable() As DataTable
-        Dim TopDirDt As DataTable = GetTopStudyDataSet().Tables(0)
-        Return TopDirDt
+        Return GetTopStudyDataSet().Tables(0)
     End Function
     Public Function GetDataSet() As DataSet
         ' Without an argument, disabled rows are left out. GetALLDataSet includes them.
@@ -427,13 +417,11 @@ Public Class Study
     End Function
     '找到所有目录
     Public Function GetDataTable() As DataTable
-        Dim dt As DataTable = GetDataSet().Tables(0)
-        Return dt
+        Return GetDataSet().Tables(0)
     End Function
     '找到所有目录
     Public Function GetDataTable(ByVal strSQL) As DataTable
-        Dim dt As DataTable = GetDataSet(strSQL).Tables(0)
-        Return dt
+        Return GetDataSet(strSQL).Tables(0)
     End Function
 
     '数据初始化
