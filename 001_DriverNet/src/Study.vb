@@ -491,17 +491,17 @@ Public Class Study
         ' Assigned to the field directly. The remaining values pass through the property setters,
         ' which normalise them.
         m_id = dr("ID")
-        Caption = CStr(dr("Caption") & "")
-        Category = CStr(dr("Category") & "")
-        Parent = CStr(dr("Parent") & "")
-        Depth = CStr(dr("Depth") & "")
-        Index = CStr(dr("Index") & "")
-        Haschilds = CStr(dr("HasChilds") & "")
-        Me.Type = CStr(dr("Type") & "")
-        Filename = CStr(dr("FileName") & "")
-        Description = CStr(dr("Description") & "")
-        Disable = CStr(dr("Disable") & "")
-        Icon = CStr(dr("Icon") & "")
+        Caption = dr("Caption") & ""
+        Category = dr("Category") & ""
+        Parent = dr("Parent") & ""
+        Depth = dr("Depth") & ""
+        Index = dr("Index") & ""
+        Haschilds = dr("HasChilds") & ""
+        Me.Type = dr("Type") & ""
+        Filename = dr("FileName") & ""
+        Description = dr("Description") & ""
+        Disable = dr("Disable") & ""
+        Icon = dr("Icon") & ""
         Dim StrFullName As String
         ' Software entries (Type 0) are always written to the same Study.rar in the temporary
         ' folder, so each read replaces the previous archive.
