@@ -456,7 +456,7 @@ Public Class Study
 
         Dim strSQL As String
         strSQL = NewSQL()
-        Dim mybby() As Byte
+        Dim mybyt() As Byte
         Dim fsTemp As FileStream
         Select Case Type
 
@@ -512,10 +512,10 @@ Public Class Study
             StrFullName = GetTmpFilePath(Filename)
         End If
         If (dr("Content") Is System.DBNull.Value) = False Then
-            mybby = CType(dr("Content"), Byte())
+            mybyt = CType(dr("Content"), Byte())
             '写入临时文件
             fsTemp = New FileStream(StrFullName, FileMode.Create)
-            fsTemp.Write(mybby, 0, mybby.Length)
+            fsTemp.Write(mybyt, 0, mybyt.Length)
             fsTemp.Close()
             ' From here on, Content holds the temporary file path, so a later AddItem or ModItem
             ' reads back this copy.
