@@ -281,9 +281,9 @@ Public Class CarCatagory
 
         TDT = GetDataTable("Select * from CarCatagory where Used=1")
         If TDT.Rows.Count = 0 Then
-            ' With no category marked, category 5 is chosen and saved as the active one.
-            SetCarCatagory(5)
-            MyCarCatagoryID = 5
+            ' With no category marked, category C1 is chosen and saved as the active one.
+            SetCarCatagory(EnumCarCatagory.C1)
+            MyCarCatagoryID = EnumCarCatagory.C1
             m_CarCatagoryID = MyCarCatagoryID
             m_CarCatagoryName = "小型汽车"
             m_CarCatagoryCode = "C1"
@@ -316,8 +316,8 @@ Public Class CarCatagory
         ' plus that ID.
         DT = GetDataTable("Select * from CarCatagory where Used=1")
         If DT.Rows.Count = 0 Then
-            SetCarCatagory(5)
-            MyCarCatagoryID = 5
+            SetCarCatagory(EnumCarCatagory.C1)
+            MyCarCatagoryID = EnumCarCatagory.C1
             m_CarCatagoryID = MyCarCatagoryID
             m_CarCatagoryName = "小型汽车"
             m_CarCatagoryCode = "C1"
@@ -415,8 +415,8 @@ Public Class CarCatagory
         Dim MyCarCatagoryID As Integer
         DT = GetDataTable("Select * from CarCatagory where Used=1")
         If DT.Rows.Count = 0 Then
-            SetCarCatagory(5)
-            MyCarCatagoryID = 5
+            SetCarCatagory(EnumCarCatagory.C1)
+            MyCarCatagoryID = EnumCarCatagory.C1
             m_CarCatagoryID = MyCarCatagoryID
             m_CarCatagoryName = "小型汽车"
             m_CarCatagoryCode = "C1"
