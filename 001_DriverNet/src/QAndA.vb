@@ -482,29 +482,29 @@ Public Class QAndA
 
 
         Dim strSql As String
-        Dim strForId As Integer
+        Dim IntForId As Integer
         Dim MyMDB As Conn
 
         Dim mComm As OleDbCommand
         ' A nonzero ID argument overrides this object's Id. If both are 0, nothing is written.
         If ID = 0 Then
             If Me.Id = 0 Then
-                strForId = 0
+                IntForId = 0
             Else
-                strForId = CInt(Me.Id)
+                IntForId = CInt(Me.Id)
             End If
         Else
-            strForId = ID
+            IntForId = ID
         End If
 
-        If strForId = 0 Then
+        If IntForId = 0 Then
             Exit Sub
         End If
 
         ' Only a wrong answer with IsAim set does anything: the question's id is added to the
         ' Aim review list. Errors from the insert are ignored.
         If IsRight = False And IsAim = True Then
-            strSql = "Insert into Aim(Aim) values (" & strForId & ")"
+            strSql = "Insert into Aim(Aim) values (" & IntForId & ")"
             On Error Resume Next
 
             MyMDB = New Conn(GetUID, GetPsw)
