@@ -33,7 +33,7 @@ namespace DevExpress.XtraGrid.Views.Grid {
             // The editor is looked up for a fixed special row handle rather than a data row, so
             // the choice of condition depends on the editor configured for that handle and not on
             // any particular data row.
-            RepositoryItem item = GetRowCellRepositoryItem(-999997, column);
+            RepositoryItem item = GetRowCellRepositoryItem(GridControl.AutoFilterRowHandle, column);
             AutoFilterCondition condition = column.OptionsFilter.AutoFilterCondition;
             // A column left at Default filters by prefix match, the same as an explicit Like.
             if(condition == AutoFilterCondition.Default) condition = AutoFilterCondition.Like;
@@ -55,8 +55,7 @@ namespace DevExpress.XtraGrid.Views.Grid {
             else op = new BinaryOperator(column.FieldName, sValue + "%", BinaryOperatorType.Like);
             // The criterion is kept as its string form. The raw value is passed separately so the
             // filter can be shown and restored later.
-            string criteria = op.ToString();
-            return new ColumnFilterInfo(criteria, GetAutoFilterDisplayText(column, _value, condition), _value, ColumnFilterType.AutoFilter);
+            return new ColumnFilterInfo(op.ToString(), GetAutoFilterDisplayText(column, _value, condition), _value, ColumnFilterType.AutoFilter);
         }
 
         /// <summary>
@@ -548,7 +547,7 @@ namespace DevExpress.XtraGrid.Views.Grid {
         } }
 
         [Browsable(false)]
-        public GridColumn PressedColumn { get { return State == GridState.ColumnDown ? ((GridHandler)Handler).DownPointHitInfo.Column : null; } }
+        public GridColumn PressedColumn { get { return State == GridState.ColumnDown ? Handler.DownPointHitInfo.Column : null; } }
 
         [Browsable(false)]
         public virtual int PreviewIndent { get { return 20; } }
