@@ -45,8 +45,7 @@ namespace DevExpress.XtraGrid.Views.Printing {
 		}
 		protected Hashtable Bricks { get { return bricks; } }
 		public void Add(string name, AppearanceObject appearance, BorderSide borderSide, Color borderColor, int borderWidth) {
-			BrickStyle b = Create(appearance, borderSide, borderColor, borderWidth);
-			Bricks[name] = b;
+			Bricks[name] = Create(appearance, borderSide, borderColor, borderWidth);
 		}
 		public void Add(string name, AppearanceObject appearance) {
 			// Defaults to no border, transparent colour and width 1.
@@ -59,9 +58,8 @@ namespace DevExpress.XtraGrid.Views.Printing {
 			BorderSide borderSide, Color borderColor, int borderWidth) {
 			// An empty border colour becomes gray, so a style never carries an unset colour.
 			if(borderColor == Color.Empty) borderColor = Color.Gray;
-			BrickStyle brick = new BrickStyle(borderSide, borderWidth, borderColor,
+			return new BrickStyle(borderSide, borderWidth, borderColor,
 				appearance.GetBackColor(), appearance.GetForeColor(), appearance.GetFont(), new BrickStringFormat(appearance.GetStringFormat()));
-			return brick;
 		}
 	}
 	/// <summary>
