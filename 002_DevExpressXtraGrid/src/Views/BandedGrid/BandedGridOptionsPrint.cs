@@ -21,9 +21,9 @@ namespace DevExpress.XtraGrid.Views.BandedGrid {
 			set {
 				// Same rule as the other options: no event when the value is unchanged.
 				if(PrintBandHeader == value) return;
-				bool val = PrintBandHeader;
+				bool prevValue = PrintBandHeader;
 				printBandHeader = value;
-				OnChanged(new BaseOptionChangedEventArgs("PrintBandHeader", val, PrintBandHeader));
+				OnChanged(new BaseOptionChangedEventArgs("PrintBandHeader", prevValue, PrintBandHeader));
 			}
 		}
 	}

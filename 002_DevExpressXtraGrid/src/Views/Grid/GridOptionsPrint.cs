@@ -40,9 +40,9 @@ namespace DevExpress.XtraGrid.Views.Grid {
 				// An equal value returns before the field changes, so listeners never see a change
 				// event whose old and new values are the same.
 				if(EnableAppearanceOddRow == value) return;
-				bool val = EnableAppearanceOddRow;
+				bool prevValue = EnableAppearanceOddRow;
 				enableAppearanceOddRow = value;
-				OnChanged(new BaseOptionChangedEventArgs("EnableAppearanceOddRow", val, EnableAppearanceOddRow));
+				OnChanged(new BaseOptionChangedEventArgs("EnableAppearanceOddRow", prevValue, EnableAppearanceOddRow));
 			}
 		}
 		[Description("Gets or sets whether the even rows are painted using the appearance settings provided by the GridViewPrintAppearances.EvenRow property when the grid control is printed."), XtraSerializableProperty, DefaultValue(false)]
@@ -50,9 +50,9 @@ namespace DevExpress.XtraGrid.Views.Grid {
 			get { return enableAppearanceEvenRow; }
 			set {
 				if(EnableAppearanceEvenRow == value) return;
-				bool val = EnableAppearanceEvenRow;
+				bool prevValue = EnableAppearanceEvenRow;
 				enableAppearanceEvenRow = value;
-				OnChanged(new BaseOptionChangedEventArgs("EnableAppearanceEvenRow", val, EnableAppearanceEvenRow));
+				OnChanged(new BaseOptionChangedEventArgs("EnableAppearanceEvenRow", prevValue, EnableAppearanceEvenRow));
 			}
 		}
 		[Description("Gets or sets a value specifying whether printed columns' widths are automatically changed so that the view fits the page width."), XtraSerializableProperty, DefaultValue(true)]
@@ -60,9 +60,9 @@ namespace DevExpress.XtraGrid.Views.Grid {
 			get { return autoWidth; }
 			set {
 				if(AutoWidth == value) return;
-				bool val = AutoWidth;
+				bool prevValue = AutoWidth;
 				autoWidth = value;
-				OnChanged(new BaseOptionChangedEventArgs("AutoWidth", val, AutoWidth));
+				OnChanged(new BaseOptionChangedEventArgs("AutoWidth", prevValue, AutoWidth));
 			}
 		}
 		[XtraSerializableProperty(), Description("Gets or sets a value specifying whether the view is printed with all master rows expanded."), DefaultValue(false)]
@@ -70,9 +70,9 @@ namespace DevExpress.XtraGrid.Views.Grid {
 			get { return expandAllDetails; }
 			set {
 				if(ExpandAllDetails == value) return;
-				bool val = ExpandAllDetails;
+				bool prevValue = ExpandAllDetails;
 				expandAllDetails = value;
-				OnChanged(new BaseOptionChangedEventArgs("ExpandAllDetails", val, ExpandAllDetails));
+				OnChanged(new BaseOptionChangedEventArgs("ExpandAllDetails", prevValue, ExpandAllDetails));
 			}
 		}
 		[Description("Gets or sets a value specifying whether the view is printed with all group rows expanded."), XtraSerializableProperty(), DefaultValue(true)]
@@ -80,9 +80,9 @@ namespace DevExpress.XtraGrid.Views.Grid {
 			get { return expandAllGroups; }
 			set {
 				if(ExpandAllGroups == value) return;
-				bool val = ExpandAllGroups;
+				bool prevValue = ExpandAllGroups;
 				expandAllGroups = value;
-				OnChanged(new BaseOptionChangedEventArgs("ExpandAllGroups", val, ExpandAllGroups));
+				OnChanged(new BaseOptionChangedEventArgs("ExpandAllGroups", prevValue, ExpandAllGroups));
 			}
 		}
 		[XtraSerializableProperty(), Description("Gets or sets a value specifying whether details can be visible within the printed view."), DefaultValue(false)]
@@ -90,9 +90,9 @@ namespace DevExpress.XtraGrid.Views.Grid {
 			get { return printDetails; }
 			set {
 				if(PrintDetails == value) return;
-				bool val = PrintDetails;
+				bool prevValue = PrintDetails;
 				printDetails = value;
-				OnChanged(new BaseOptionChangedEventArgs("PrintDetails", val, PrintDetails));
+				OnChanged(new BaseOptionChangedEventArgs("PrintDetails", prevValue, PrintDetails));
 			}
 		}
 		[XtraSerializableProperty(), DefaultValue(false), Description("Gets or sets a value specifying whether the filter panel is printed.")]
@@ -100,9 +100,9 @@ namespace DevExpress.XtraGrid.Views.Grid {
 			get { return printFilterInfo; }
 			set {
 				if(PrintFilterInfo == value) return;
-				bool val = PrintFilterInfo;
+				bool prevValue = PrintFilterInfo;
 				printFilterInfo = value;
-				OnChanged(new BaseOptionChangedEventArgs("PrintFilterInfo", val, PrintFilterInfo));
+				OnChanged(new BaseOptionChangedEventArgs("PrintFilterInfo", prevValue, PrintFilterInfo));
 			}
 		}
 		[XtraSerializableProperty(), DefaultValue(true), Description("Gets or sets a value specifying whether the view footer is printed.")]
@@ -110,9 +110,9 @@ namespace DevExpress.XtraGrid.Views.Grid {
 			get { return printFooter; }
 			set {
 				if(PrintFooter == value) return;
-				bool val = PrintFooter;
+				bool prevValue = PrintFooter;
 				printFooter = value;
-				OnChanged(new BaseOptionChangedEventArgs("PrintFooter", val, PrintFooter));
+				OnChanged(new BaseOptionChangedEventArgs("PrintFooter", prevValue, PrintFooter));
 			}
 		}
 		[XtraSerializableProperty(), DefaultValue(true), Description("Gets or sets a value specifying whether group footers are printed.")]
@@ -120,9 +120,9 @@ namespace DevExpress.XtraGrid.Views.Grid {
 			get { return printGroupFooter; }
 			set {
 				if(PrintGroupFooter == value) return;
-				bool val = PrintGroupFooter;
+				bool prevValue = PrintGroupFooter;
 				printGroupFooter = value;
-				OnChanged(new BaseOptionChangedEventArgs("PrintGroupFooter", val, PrintGroupFooter));
+				OnChanged(new BaseOptionChangedEventArgs("PrintGroupFooter", prevValue, PrintGroupFooter));
 			}
 		}
 		[XtraSerializableProperty(), Description("Gets or sets a value specifying whether column headers are printed."), DefaultValue(true)]
@@ -130,9 +130,9 @@ namespace DevExpress.XtraGrid.Views.Grid {
 			get { return printHeader; }
 			set {
 				if(PrintHeader == value) return;
-				bool val = PrintHeader;
+				bool prevValue = PrintHeader;
 				printHeader = value;
-				OnChanged(new BaseOptionChangedEventArgs("PrintHeader", val, PrintHeader));
+				OnChanged(new BaseOptionChangedEventArgs("PrintHeader", prevValue, PrintHeader));
 			}
 		}
 		[Description("Gets or sets a value specifying whether horizontal grid lines are printed."), DefaultValue(true), XtraSerializableProperty()]
@@ -140,9 +140,9 @@ namespace DevExpress.XtraGrid.Views.Grid {
 			get { return printHorzLines; }
 			set {
 				if(PrintHorzLines == value) return;
-				bool val = PrintHorzLines;
+				bool prevValue = PrintHorzLines;
 				printHorzLines = value;
-				OnChanged(new BaseOptionChangedEventArgs("PrintHorzLines", val, PrintHorzLines));
+				OnChanged(new BaseOptionChangedEventArgs("PrintHorzLines", prevValue, PrintHorzLines));
 			}
 		}
 		[DefaultValue(false), XtraSerializableProperty(), Description("Gets or sets a value specifying whether the preview sections are printed.")]
@@ -150,9 +150,9 @@ namespace DevExpress.XtraGrid.Views.Grid {
 			get { return printPreview; }
 			set {
 				if(PrintPreview == value) return;
-				bool val = PrintPreview;
+				bool prevValue = PrintPreview;
 				printPreview = value;
-				OnChanged(new BaseOptionChangedEventArgs("PrintPreview", val, PrintPreview));
+				OnChanged(new BaseOptionChangedEventArgs("PrintPreview", prevValue, PrintPreview));
 			}
 		}
 		[DefaultValue(true), XtraSerializableProperty(), Description("Gets or sets a value specifying whether vertical grid lines are printed.")]
@@ -160,9 +160,9 @@ namespace DevExpress.XtraGrid.Views.Grid {
 			get { return printVertLines; }
 			set {
 				if(PrintVertLines == value) return;
-				bool val = PrintVertLines;
+				bool prevValue = PrintVertLines;
 				printVertLines = value;
-				OnChanged(new BaseOptionChangedEventArgs("PrintVertLines", val, PrintVertLines));
+				OnChanged(new BaseOptionChangedEventArgs("PrintVertLines", prevValue, PrintVertLines));
 			}
 		}
 		[DefaultValue(false), XtraSerializableProperty(), Description("Gets or sets a value specifying whether print appearances are used when the grid control is printed.")]
@@ -170,9 +170,9 @@ namespace DevExpress.XtraGrid.Views.Grid {
 			get { return usePrintStyles; }
 			set {
 				if(UsePrintStyles == value) return;
-				bool val = UsePrintStyles;
+				bool prevValue = UsePrintStyles;
 				usePrintStyles = value;
-				OnChanged(new BaseOptionChangedEventArgs("UsePrintStyles", val, UsePrintStyles));
+				OnChanged(new BaseOptionChangedEventArgs("UsePrintStyles", prevValue, UsePrintStyles));
 			}
 		}
 		/// <summary>
