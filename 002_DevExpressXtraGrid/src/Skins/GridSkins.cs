@@ -142,27 +142,27 @@ namespace DevExpress.XtraGrid.Drawing {
 		/// </summary>
 		public override void DrawObject(Utils.Drawing.ObjectInfoArgs e) {
 			DetailButtonObjectInfoArgs info = e as DetailButtonObjectInfoArgs;
-			Brush b, bShadow;
+			Brush signBrush, backBrush;
 			Rectangle r = e.Bounds;
 			Graphics g = e.Graphics;
-			Pen penNormal;
+			Pen borderPen;
 			// Enabled buttons have a dark sign on a light fill; disabled ones are all light.
 			if(e.State == Utils.Drawing.ObjectState.Disabled) {
-				b = SystemBrushes.ControlLightLight;
-				bShadow = SystemBrushes.ControlLight;
-				penNormal = SystemPens.ControlLightLight;
+				signBrush = SystemBrushes.ControlLightLight;
+				backBrush = SystemBrushes.ControlLight;
+				borderPen = SystemPens.ControlLightLight;
 			} else {
-				b = SystemBrushes.ControlDarkDark;
-				bShadow = SystemBrushes.ControlLightLight;
-				penNormal = SystemPens.ControlDark;
+				signBrush = SystemBrushes.ControlDarkDark;
+				backBrush = SystemBrushes.ControlLightLight;
+				borderPen = SystemPens.ControlDark;
 			}
-			Utils.Paint.XPaint.Graphics.DrawRectangle(g, penNormal, r);
+			Utils.Paint.XPaint.Graphics.DrawRectangle(g, borderPen, r);
 			// Shrink past the border so the fill and the sign stay inside it.
 			r.Inflate(-1, -1);
-			e.Cache.Paint.FillRectangle(g, bShadow, r);
-			e.Cache.Paint.FillRectangle(g, b, new Rectangle(r.Left + 2, r.Top + 4, 5, 1));
+			e.Cache.Paint.FillRectangle(g, backBrush, r);
+			e.Cache.Paint.FillRectangle(g, signBrush, new Rectangle(r.Left + 2, r.Top + 4, 5, 1));
 			// The vertical bar is added only while collapsed, turning the minus into a plus.
-			if(!info.Expanded) e.Cache.Paint.FillRectangle(g, b, new Rectangle(r.Left + 4, r.Top + 2, 1, 5));
+			if(!info.Expanded) e.Cache.Paint.FillRectangle(g, signBrush, new Rectangle(r.Left + 4, r.Top + 2, 1, 5));
 		}
 	}
 
