@@ -500,15 +500,15 @@ namespace DevExpress.XtraGrid.Views.Grid {
         [ Browsable(false), DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)]
         public override GridColumn FocusedColumn { get { return fFocusedColumn; } 
             set { if(FocusedColumn == value) return;
-                GridColumn oldCore = fFocusedColumn;
+                GridColumn prevFocusedColumn = fFocusedColumn;
                 CloseEditor();
                 fFocusedColumn = value;
                 if(value != null) MakeColumnVisible(value);
                 // The old column is redrawn only if it still belongs to a view, because a column
                 // removed from the grid has no cell to update.
-                if(oldCore != null && oldCore.View != null) UpdateCellViewInfo(FocusedRowHandle, oldCore, BaseViewInfo.EmptyPoint);
+                if(prevFocusedColumn != null && prevFocusedColumn.View != null) UpdateCellViewInfo(FocusedRowHandle, prevFocusedColumn, BaseViewInfo.EmptyPoint);
                 UpdateCellViewInfo(FocusedRowHandle, fFocusedColumn, BaseViewInfo.EmptyPoint);
-                DoFocusedColumnChanged(oldCore, FocusedColumn);
+                DoFocusedColumnChanged(prevFocusedColumn, FocusedColumn);
             } 
         }
 
