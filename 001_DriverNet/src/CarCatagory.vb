@@ -151,7 +151,7 @@ Public Class CarCatagory
         DC = New OleDbCommand
         DA = New OleDbDataAdapter
         DS = New DataSet
-        DC.Connection = Db.i
+        DC.Connection = Db.Connection
         DC.CommandText = strSQL
         DC.CommandType = CommandType.Text
         DA.SelectCommand = DC
@@ -183,7 +183,7 @@ Public Class CarCatagory
 
         DC = New OleDbCommand
 
-        DC.Connection = Db.i
+        DC.Connection = Db.Connection
         ' Clears every flag before setting one, so at most one category is marked Used. If the ID
         ' matches no row, no category is marked.
         strSql = "Update CarCatagory set Used=0"
@@ -211,7 +211,7 @@ Public Class CarCatagory
         DC = New OleDbCommand
         DA = New OleDbDataAdapter
         DS = New DataSet
-        DC.Connection = Db.i
+        DC.Connection = Db.Connection
         ' CLng throws if ID is not numeric.
         DC.CommandText = NewSQL() & " where id = " & CLng(ID)
         DC.CommandType = CommandType.Text

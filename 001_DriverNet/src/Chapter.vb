@@ -57,7 +57,7 @@ Public Class Chapter
             SQL = "Update QA set Exercise= " & IIf(IsExercise, 1, 0) & " where Chapter= " & c & " and Verdict= " & v
 
             Cmd = New OleDb.OleDbCommand()
-            Cmd.Connection = gcn.i
+            Cmd.Connection = gcn.Connection
             Cmd.CommandText = SQL
 
             RowCount = Cmd.ExecuteNonQuery()
@@ -84,7 +84,7 @@ Public Class Chapter
             ")"
 
             Cmd = New OleDb.OleDbCommand()
-            Cmd.Connection = gcn.i
+            Cmd.Connection = gcn.Connection
             Cmd.CommandText = SQL
             ' When Title is Nothing (set from an empty string), DBNull is written instead.
             Cmd.Parameters.AddWithValue("@Title", IIf(Me.Title Is Nothing, DBNull.Value, Me.Title))
@@ -115,7 +115,7 @@ Public Class Chapter
 
 
             Cmd = New OleDb.OleDbCommand()
-            Cmd.Connection = gcn.i
+            Cmd.Connection = gcn.Connection
             Cmd.CommandText = SQL
             Cmd.Parameters.AddWithValue("@Title", IIf(Me.Title Is Nothing, DBNull.Value, Me.Title))
 
@@ -137,7 +137,7 @@ Public Class Chapter
             ' they are.
             SQL = "Delete from Chapter where Chapter= " & Me.h
             Cmd = New OleDb.OleDbCommand()
-            Cmd.Connection = gcn.i
+            Cmd.Connection = gcn.Connection
             Cmd.CommandText = SQL
 
             RowCount = Cmd.ExecuteNonQuery()

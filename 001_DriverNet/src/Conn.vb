@@ -6,7 +6,7 @@ Imports System.Data.OleDb
 Public Class Conn
     Private mUID As String
     Private mPWD As String
-    Public ReadOnly Property i() As OleDb.OleDbConnection
+    Public ReadOnly Property Connection() As OleDb.OleDbConnection
         Get
             ' An open connection is reused. In any other state the connection string is rebuilt
             ' and the connection is opened again.
@@ -22,11 +22,11 @@ Public Class Conn
         End Get
     End Property
     ''' <summary>
-    ''' The same opened shared connection that i returns.
+    ''' The same opened shared connection that Connection returns.
     ''' </summary>
     Public ReadOnly Property objConn() As OleDb.OleDbConnection
         Get
-            Return i
+            Return Connection
         End Get
     End Property
 
@@ -35,7 +35,7 @@ Public Class Conn
         Dim cmd As New OleDbCommand
         Dim da As New OleDbDataAdapter
         Dim ds As New DataSet
-        cmd.Connection = i
+        cmd.Connection = Connection
         cmd.CommandText = strSQL
         cmd.CommandType = CommandType.Text
         da.SelectCommand = cmd
@@ -48,7 +48,7 @@ Public Class Conn
     End Function
     Function ExecuteNonQuery(ByVal StrSQL As String) As Integer
         Dim cmd As New OleDbCommand
-        cmd.Connection = i
+        cmd.Connection = Connection
         cmd.CommandText = StrSQL
         cmd.CommandType = CommandType.Text
 
@@ -56,7 +56,7 @@ Public Class Conn
     End Function
     Function ExecuteReader(ByVal StrSQL As String) As OleDbDataReader
         Dim cmd As New OleDbCommand
-        cmd.Connection = i
+        cmd.Connection = Connection
         cmd.CommandText = StrSQL
         cmd.CommandType = CommandType.Text
 
@@ -70,7 +70,7 @@ Public Class Conn
     ''' </summary>
     Function ExecuteScalar(ByVal StrSQL As String)
         Dim cmd As New OleDbCommand
-        cmd.Connection = i
+        cmd.Connection = Connection
         cmd.CommandText = StrSQL
         cmd.CommandType = CommandType.Text
         ExecuteScalar = cmd.ExecuteScalar()

@@ -105,7 +105,7 @@ Public Class School
     Private Function Execute(ByVal SQL As String) As CMyErr
         Dim cnn As Conn = New Conn(GetUID(), GetPsw())
         Dim Cmd As New Command
-        Cmd.ActiveConnection = cnn.i
+        Cmd.ActiveConnection = cnn.Connection
         Cmd.CommandText = SQL
         Dim RowCount As Integer
         ' ADODB fills RowCount by reference with the number of affected records.
@@ -123,7 +123,7 @@ Public Class School
         Dim dad As New OleDb.OleDbDataAdapter
         Dim ds As New DataSet
         Dim dt As DataTable
-        Cmd.Connection = cnn.i
+        Cmd.Connection = cnn.Connection
         Cmd.CommandText = NewSQL()
         Cmd.CommandType = CommandType.Text
         ' The command builder derives the UPDATE from the select, so School must return a key
@@ -186,7 +186,7 @@ Public Class School
         Dim Cmd As New OleDb.OleDbCommand
         Dim dad As New OleDb.OleDbDataAdapter
         Dim ds As New DataSet
-        Cmd.Connection = cnn.i
+        Cmd.Connection = cnn.Connection
         Cmd.CommandText = strSQL
         Cmd.CommandType = CommandType.Text
         dad.SelectCommand = Cmd
@@ -208,7 +208,7 @@ Public Class School
         Dim dad As New OleDb.OleDbDataAdapter
         Dim ds As New DataSet
         Dim dt As DataTable
-        Cmd.Connection = cnn.i
+        Cmd.Connection = cnn.Connection
         Cmd.CommandText = NewSQL()
         Cmd.CommandType = CommandType.Text
         dad.SelectCommand = Cmd
@@ -333,7 +333,7 @@ Public Class Setting
         ' SetID is written back with its own value, and the same value selects the row.
         Dim strSQL As String = "update Setting set SetID=" & NullStr(Setid, False) & ",Description=" & NullStr(Description, True) & ",SetValue=" & NullStr(Setvalue, True) & " where SetID= " & Setid
         Dim Cmd As New OleDb.OleDbCommand
-        Cmd.Connection = cnn.i
+        Cmd.Connection = cnn.Connection
         Cmd.CommandText = strSQL
         RowCount = Cmd.ExecuteNonQuery
         Return New CMyErr(Err, RowCount)
@@ -347,7 +347,7 @@ Public Class Setting
             ' order matters.
             Dim Strsql As String = "Update Setting set setvalue= ? where SetId=" & SetID
             Dim Cmd As New OleDb.OleDbCommand
-            Cmd.Connection = cnn.i
+            Cmd.Connection = cnn.Connection
             Cmd.CommandText = Strsql
             ' A Nothing value is written as an empty string.
             Cmd.Parameters.AddWithValue("@SetValue", If(SetValue, ""))
@@ -374,7 +374,7 @@ Public Class Setting
         Dim Cmd As New OleDb.OleDbCommand
         Dim dad As New OleDb.OleDbDataAdapter
         Dim ds As New DataSet
-        Cmd.Connection = cnn.i
+        Cmd.Connection = cnn.Connection
         Cmd.CommandText = strSQL
         Cmd.CommandType = CommandType.Text
         dad.SelectCommand = Cmd
@@ -401,7 +401,7 @@ Public Class Setting
         Dim dad As New OleDb.OleDbDataAdapter
         Dim ds As New DataSet
         Dim dt As DataTable
-        Cmd.Connection = cnn.i
+        Cmd.Connection = cnn.Connection
         ' CLng makes a non-numeric ID throw before the query runs.
         Cmd.CommandText = NewSQL() & " where SetID=" & CLng(ID)
         Cmd.CommandType = CommandType.Text

@@ -162,7 +162,7 @@ Module ModTest
 
     Private Sub Test2()
         Dim cn As New Conn("ExampleUser", "PASSWORD_PLACEHOLDER")
-        Dim conn As OleDbConnection = cn.i
+        Dim conn As OleDbConnection = cn.Connection
         Dim tbl As DataTable
         Dim row As DataRow
         Dim strName As String

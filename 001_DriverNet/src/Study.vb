@@ -225,7 +225,7 @@ Public Class Study
         Dim ds As New DataSet()
 
         ' Set connection for the commands
-        mycmd.Connection = cnn.i
+        mycmd.Connection = cnn.Connection
         ' Write a SQL select statement
         mycmd.CommandText = NewSQL()
         mycmd.CommandType = CommandType.Text
@@ -295,7 +295,7 @@ Public Class Study
         Dim ds As New DataSet()
 
         ' Set connection for the commands
-        mycmd.Connection = cnn.i
+        mycmd.Connection = cnn.Connection
         ' Write a SQL select statement
         mycmd.CommandText = NewSQL() & " where Id= " & Id
         mycmd.CommandType = CommandType.Text
@@ -405,7 +405,7 @@ Public Class Study
         Dim ds As New DataSet()
 
         ' Set connection for the commands
-        mycmd.Connection = cnn.i
+        mycmd.Connection = cnn.Connection
         ' Write a SQL select statement
         mycmd.CommandText = strSQL
         mycmd.CommandType = CommandType.Text
@@ -468,7 +468,7 @@ Public Class Study
         End Select
 
         ' Set connection for the commands
-        mycmd.Connection = cnn.i
+        mycmd.Connection = cnn.Connection
         ' Write a SQL select statement
         mycmd.CommandText = strSQL
         mycmd.CommandType = CommandType.Text

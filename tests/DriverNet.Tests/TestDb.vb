@@ -6,7 +6,7 @@ Imports Driver.Net
 
 ''' <summary>
 ''' Puts a fresh copy of the built database (data/driver.mdb beside DriverNet.exe) in a temp folder
-''' and opens the program's shared connection, ModTest.g_Conn, on it; Conn.i then reuses that open
+''' and opens the program's shared connection, ModTest.g_Conn, on it; Conn.Connection then reuses that open
 ''' connection. ModTest is Friend, so its fields are reached by reflection.
 ''' </summary>
 Public Module TestDb
@@ -124,7 +124,7 @@ Public Module TestDb
 
     ''' <summary>Rows of a query on the program's own connection; its ? marks take values, in order.</summary>
     Public Function Rows(ByVal sql As String, ByVal ParamArray values() As Object) As DataRowCollection
-        Dim cmd As DbCommand = New Conn("", "").i.CreateCommand()
+        Dim cmd As DbCommand = New Conn("", "").Connection.CreateCommand()
         cmd.CommandText = sql
         For Each value As Object In values
             Dim p As DbParameter = cmd.CreateParameter()
