@@ -90,7 +90,7 @@ Partial Public Class FrmExam
 
     End Sub
 
-    Private Sub FrmAnswer_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub FrmExam_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Binding the data and the first GetNext move the grid focus, and the flag keeps
         ' FocusedChanged from reacting. SetFocuse clears it again when done.
         FormLoading = True
@@ -171,7 +171,7 @@ Partial Public Class FrmExam
             m_MyCurProblem = I
             MsgBox("未找到指定的试题!", MsgBoxStyle.Information, "提示")
             Exit Sub
-        ElseIf I <> MyCurproperblem Then
+        ElseIf I <> MyCurProblem Then
             LabQuestion.Visible = True
             LabA.Visible = True
             LabB.Visible = True
@@ -183,7 +183,7 @@ Partial Public Class FrmExam
         End If
         ' Refocusing the current cell does not reload the question, so the answer shown in LabAns
         ' is kept, and so are the labels that were hidden for it.
-        If I = MyCurproperblem Then
+        If I = MyCurProblem Then
             Exit Sub
         End If
         ' This is set before the Id check, so a missing question is not looked up again while its
@@ -254,7 +254,7 @@ Partial Public Class FrmExam
         InputAnsToGrid(s)
     End Sub
     Private Sub InputAnsToGrid(ByVal StrAns As String)
-        Dim PI, QI As Integer
+        Dim ColumnIndex, RowIndex As Integer
         ' Choices whose labels are hidden cannot be answered. This covers two-option questions and
         ' questions blanked by the YiBiaoPan limit.
         If Not LabA.Visible Or Not LabAnsA.Visible Then
@@ -276,23 +276,23 @@ Partial Public Class FrmExam
         LabAns.Text = "_____" & StrAns & "_____"
         ' The grid is 5 rows of 20 answer cells. Index 47 gives row 2 and column 7, which is
         ' shifted by one past the question-number column to "H" (caption 8).
-        QI = FrmCarCatagory.CurProblemIndexOriginality \ 20 '取得行号，从0开始
-        PI = FrmCarCatagory.CurProblemIndexOriginality Mod 20 '取得列号，从0开始。
+        RowIndex = FrmCarCatagory.CurProblemIndexOriginality \ 20 '取得行号，从0开始
+        ColumnIndex = FrmCarCatagory.CurProblemIndexOriginality Mod 20 '取得列号，从0开始。
         Dim c As New DevExpress.XtraGrid.Columns.GridColumn
-        c = GridView1.Columns.Item(PI + 1)
-        GridView1.SetRowCellValue(QI, c, StrAns)
+        c = GridView1.Columns.Item(ColumnIndex + 1)
+        GridView1.SetRowCellValue(RowIndex, c, StrAns)
         ' Each slot holds Id, No, question text and "1" or "0" for right or wrong, separated by
         ' Chr(0). Answering again overwrites the slot, so only the last choice counts.
         _ExamResult(FrmCarCatagory.CurProblemIndexOriginality) = QA.Id & Chr(0) & QA.No & Chr(0) & QA.Question & Chr(0) & IIf(QA.Judicious(StrAns), "1", "0")
     End Sub
     Private Sub SetFocuse()
-        Dim PI, QI As Integer
-        QI = FrmCarCatagory.CurProblemIndexOriginality \ 20 '取得行号，从0开始
-        PI = FrmCarCatagory.CurProblemIndexOriginality Mod 20 '取得列号，从0开始。
+        Dim ColumnIndex, RowIndex As Integer
+        RowIndex = FrmCarCatagory.CurProblemIndexOriginality \ 20 '取得行号，从0开始
+        ColumnIndex = FrmCarCatagory.CurProblemIndexOriginality Mod 20 '取得列号，从0开始。
         Dim c As New DevExpress.XtraGrid.Columns.GridColumn
-        c = GridView1.Columns.Item(PI + 1)
+        c = GridView1.Columns.Item(ColumnIndex + 1)
         FormLoading = True
-        GridView1.FocusedRowHandle = QI
+        GridView1.FocusedRowHandle = RowIndex
         GridView1.FocusedColumn = c
         FormLoading = False
         Me.GridAnsInput.Focus()
@@ -327,7 +327,7 @@ Partial Public Class FrmExam
     ''' Starting at -1 means the first ShowQA never matches and always loads its question.
     ''' </summary>
     Dim m_MyCurProblem As Integer = -1
-    Private ReadOnly Property MyCurproperblem() As Integer
+    Private ReadOnly Property MyCurProblem() As Integer
         Get
             Return m_MyCurProblem
         End Get
