@@ -26,7 +26,6 @@ Public Class FrmChapter
 
         Dim Col As DevExpress.XtraGrid.Columns.GridColumn
         Dim ChapterID As Integer
-        Col = New DevExpress.XtraGrid.Columns.GridColumn
         ' Columns(0) is the chapter-number column because the designer adds it first, and column
         ' moving is disabled, so the index cannot change at runtime.
         Col = Me.GridView1.Columns(0)
@@ -54,7 +53,6 @@ Public Class FrmChapter
 
         Dim Col As DevExpress.XtraGrid.Columns.GridColumn
         Dim ChapterID As Integer
-        Col = New DevExpress.XtraGrid.Columns.GridColumn
         Col = Me.GridView1.Columns(0)
         Dim ShowText As String
         ShowText = "章节号= " & Me.GridView1.GetFocusedRowCellValue(Col) & vbCrLf

@@ -278,7 +278,7 @@ Partial Public Class FrmExam
         ' shifted by one past the question-number column to "H" (caption 8).
         RowIndex = FrmCarCatagory.CurProblemIndexOriginality \ 20 '取得行号，从0开始
         ColumnIndex = FrmCarCatagory.CurProblemIndexOriginality Mod 20 '取得列号，从0开始。
-        Dim c As New DevExpress.XtraGrid.Columns.GridColumn
+        Dim c As DevExpress.XtraGrid.Columns.GridColumn
         c = GridView1.Columns.Item(ColumnIndex + 1)
         GridView1.SetRowCellValue(RowIndex, c, StrAns)
         ' Each slot holds Id, No, question text and "1" or "0" for right or wrong, separated by
@@ -289,7 +289,7 @@ Partial Public Class FrmExam
         Dim ColumnIndex, RowIndex As Integer
         RowIndex = FrmCarCatagory.CurProblemIndexOriginality \ 20 '取得行号，从0开始
         ColumnIndex = FrmCarCatagory.CurProblemIndexOriginality Mod 20 '取得列号，从0开始。
-        Dim c As New DevExpress.XtraGrid.Columns.GridColumn
+        Dim c As DevExpress.XtraGrid.Columns.GridColumn
         c = GridView1.Columns.Item(ColumnIndex + 1)
         FormLoading = True
         GridView1.FocusedRowHandle = RowIndex

@@ -56,7 +56,7 @@ Public Class FrmExamResult
         If Me.GridView1.RowCount = 0 Then Exit Sub
         Dim jj As Integer = Me.GridView1.GetSelectedRows()(0)
         Dim colIndex As Integer = Me.GridView1.FocusedColumn.AbsoluteIndex
-        Dim colQAID As New DevExpress.XtraGrid.Columns.GridColumn
+        Dim colQAID As DevExpress.XtraGrid.Columns.GridColumn
         ' Columns(0) is the hidden OrigID column, so the ID comes from it whichever cell was
         ' clicked.
         colQAID = Me.GridView1.Columns(0)

@@ -58,7 +58,7 @@ Public Class FrmFind
         If Me.GridView1.RowCount = 0 Then Exit Sub
         Dim selectedrow As Integer = Me.GridView1.GetSelectedRows()(0)
         Dim IntCol As Integer = Me.GridView1.FocusedColumn.AbsoluteIndex
-        Dim objGridColumn As New DevExpress.XtraGrid.Columns.GridColumn
+        Dim objGridColumn As DevExpress.XtraGrid.Columns.GridColumn
         ' Column 0 is the hidden OrigID column (field "ID"); reordering the designer's column list
         ' changes which value is read.
         objGridColumn = Me.GridView1.Columns(0)
