@@ -47,7 +47,7 @@ Public Class FrmInfomation
             ' Releasing the panel's mouse capture lets the message sent next hand the press to
             ' Windows as a drag of this borderless window.
             ReleaseCapture()
-            SendMessage(Me.Handle, 161, 2, 0)
+            SendMessage(Me.Handle, WM_NCLBUTTONDOWN, HTCAPTION, 0)
         End If
     End Sub
 
