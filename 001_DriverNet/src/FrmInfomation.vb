@@ -33,7 +33,7 @@ Public Class FrmInfomation
     ''' The values are copied only here, so LabCaption and LabTitle must be set before the form is
     ''' shown.
     ''' </summary>
-    Private Sub FrmIniProblem_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub FrmInfomation_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         TxtMsg.Text = LabCaption
         LabTitel.Text = LabTitle
     End Sub
