@@ -405,14 +405,14 @@ Public Class FrmAnswer
 
         ' The settings are read in the constructor, so SpeTime, IsWritetoAim and AutoNext are set
         ' before Load uses them. Any nonzero value counts as True.
-        Dim tempstr As New Setting(4)
-        SpeTime = tempstr.Setvalue
+        Dim tempSetting As New Setting(4)
+        SpeTime = tempSetting.Setvalue
 
-        tempstr = New Setting(3)
-        IsWritetoAim = IIf(tempstr.Setvalue = 0, False, True)
+        tempSetting = New Setting(3)
+        IsWritetoAim = IIf(tempSetting.Setvalue = 0, False, True)
 
-        tempstr = New Setting(2)
-        AutoNext = IIf(tempstr.Setvalue = 0, False, True)
+        tempSetting = New Setting(2)
+        AutoNext = IIf(tempSetting.Setvalue = 0, False, True)
 
 
         '在 InitializeComponent() 调用之后添加任何初始化。
