@@ -42,8 +42,7 @@ Public Class FrmSeting
         For Each dr As DataRow In DT.Rows
             If n > 0 Then ReDim Preserve ChkListID(n)
             ChkListID(n) = dr("ID")
-            Dim de As DataRow = dr
-            ChkList.Items.Add(de("Caption"), IIf(dr("Exercise") = 1, True, False))
+            ChkList.Items.Add(dr("Caption"), IIf(dr("Exercise") = 1, True, False))
             n = n + 1
         Next
 
