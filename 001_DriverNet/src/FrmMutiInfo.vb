@@ -33,7 +33,7 @@ Public Class FrmMutiInfo
         End If
     End Sub
     Private Sub FrmMutiInfo_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        CloseChildFrm(CStr(Me.Tag))
+        CloseChildFrm(Me.Tag)
     End Sub
     ''' <summary>
     ''' FrmStudy must be set before the form loads.
