@@ -45,8 +45,8 @@ Public Class FrmMutiInfo
         IniCmb()
     End Sub
     Private Sub CmbList_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CmbList.SelectedIndexChanged
-        Dim nAry As New Study(CmbListID(CmbList.SelectedIndex))
-        Me.WebBrowser1.Navigate(nAry.FullFilePath)
+        Dim childStudy As New Study(CmbListID(CmbList.SelectedIndex))
+        Me.WebBrowser1.Navigate(childStudy.FullFilePath)
     End Sub
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
