@@ -85,8 +85,6 @@ Public Class Mainfrm
     End Sub
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        Dim navBar As DevExpress.XtraNavBar.NavBarControl = NavBarControl1
-        navBar = Nothing
     End Sub
 
     Private Sub NavA01_LinkClicked(ByVal sender As Object, ByVal e As DevExpress.XtraNavBar.NavBarLinkEventArgs)
