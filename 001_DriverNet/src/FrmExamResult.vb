@@ -54,7 +54,7 @@ Public Class FrmExamResult
     End Sub
     Private Sub GridControl1_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles GridControl1.DoubleClick
         If Me.GridView1.RowCount = 0 Then Exit Sub
-        Dim jj As Integer = Me.GridView1.GetSelectedRows()(0)
+        Dim selectedRow As Integer = Me.GridView1.GetSelectedRows()(0)
         Dim colIndex As Integer = Me.GridView1.FocusedColumn.AbsoluteIndex
         Dim colQAID As DevExpress.XtraGrid.Columns.GridColumn
         ' Columns(0) is the hidden OrigID column, so the ID comes from it whichever cell was
