@@ -283,7 +283,7 @@ Partial Public Class FrmExam
         GridView1.SetRowCellValue(RowIndex, c, StrAns)
         ' Each slot holds Id, No, question text and "1" or "0" for right or wrong, separated by
         ' Chr(0). Answering again overwrites the slot, so only the last choice counts.
-        _ExamResult(FrmCarCatagory.CurProblemIndexOriginality) = QA.Id & Chr(0) & QA.No & Chr(0) & QA.Question & Chr(0) & IIf(QA.Judicious(StrAns), "1", "0")
+        _ExamResult(FrmCarCatagory.CurProblemIndexOriginality) = QA.Id & Spe & QA.No & Spe & QA.Question & Spe & IIf(QA.Judicious(StrAns), "1", "0")
     End Sub
     Private Sub SetFocuse()
         Dim ColumnIndex, RowIndex As Integer
@@ -315,7 +315,7 @@ Partial Public Class FrmExam
         For i As Integer = 0 To 99
             ' "-1" in the last field marks an unanswered question in the result written on
             ' submission.
-            _ExamResult(i) = "0" & Chr(0) & "0" & Chr(0) & "0" & Chr(0) & "-1"
+            _ExamResult(i) = "0" & Spe & "0" & Spe & "0" & Spe & "-1"
         Next
     End Sub
     ''' <summary>
