@@ -367,7 +367,7 @@ Partial Public Class FrmExam
         s = s.Substring(s.Length - 1)
         InputAnsToGrid(s)
     End Sub
-    Private Sub PicAns_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox2.Click
+    Private Sub PictureBox2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox2.Click
         Dim msgstr As String = "用鼠标：    " & vbCrLf & _
                                "    点击答案即可。" & vbCrLf & _
                                "键盘：    " & vbCrLf & _
