@@ -247,9 +247,9 @@ Public Class CarCatagory
         Db.ExecuteNonQuery("Delete from ExamResult")
         TempStr = ""
         For I = 0 To Str.GetUpperBound(0)
-            ' Each entry holds at least four fields separated by Chr(0): OrigID, NoId, Caption and
+            ' Each entry holds at least four fields separated by Spe (Chr(0)): OrigID, NoId, Caption and
             ' Result. Fields 0, 1 and 3 go into the SQL unquoted, so they must be numeric text.
-            Dim TempStrArr() As String = Split(Str(I), Chr(0))
+            Dim TempStrArr() As String = Split(Str(I), Spe)
 
             ' ID is the position in the input array, so ReadExamResult returns the questions in
             ' exam order.

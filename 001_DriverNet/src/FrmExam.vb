@@ -282,7 +282,7 @@ Partial Public Class FrmExam
         c = GridView1.Columns.Item(ColumnIndex + 1)
         GridView1.SetRowCellValue(RowIndex, c, StrAns)
         ' Each slot holds Id, No, question text and "1" or "0" for right or wrong, separated by
-        ' Chr(0). Answering again overwrites the slot, so only the last choice counts.
+        ' Spe (Chr(0)). Answering again overwrites the slot, so only the last choice counts.
         _ExamResult(FrmCarCatagory.CurProblemIndexOriginality) = QA.Id & Spe & QA.No & Spe & QA.Question & Spe & IIf(QA.Judicious(StrAns), "1", "0")
     End Sub
     Private Sub SetFocuse()
