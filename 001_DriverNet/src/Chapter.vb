@@ -11,9 +11,9 @@ Public Class Chapter
     ''' Chapter number as text. The setter runs it through CLng, so non-numeric text throws
     ''' InvalidCastException. An empty string stores Nothing.
     ''' </summary>
-    Public Property h() As String
+    Public Property ChapterNo() As String
         Get
-            h = mChapter
+            ChapterNo = mChapter
         End Get
         Set(ByVal Value As String)
             If Value = "" Then
@@ -79,7 +79,7 @@ Public Class Chapter
             ' parameter. OLE DB binds "?" by position, so the "@Title" name is not used for
             ' matching.
             SQL = "insert into Chapter( Chapter,Title) values ( " & _
-            NullStr(Me.h, False) & _
+            NullStr(Me.ChapterNo, False) & _
             ",?" & _
             ")"
 
@@ -105,13 +105,13 @@ Public Class Chapter
         Dim SQL As String
         Try
             ' The row is located by the same number it is written with, so this cannot renumber a
-            ' chapter. It only changes Title, and h must already be set.
+            ' chapter. It only changes Title, and ChapterNo must already be set.
             SQL = "update Chapter set " & _
             "Chapter=" & _
-            NullStr(Me.h, False) & "," & _
+            NullStr(Me.ChapterNo, False) & "," & _
             "Title=" & _
             "?" & _
-            " where Chapter=" & Me.h & ""
+            " where Chapter=" & Me.ChapterNo & ""
 
 
             Cmd = New OleDb.OleDbCommand()
@@ -135,7 +135,7 @@ Public Class Chapter
         Try
             ' Only the Chapter row is removed. QA rows carrying this chapter number are left as
             ' they are.
-            SQL = "Delete from Chapter where Chapter= " & Me.h
+            SQL = "Delete from Chapter where Chapter= " & Me.ChapterNo
             Cmd = New OleDb.OleDbCommand()
             Cmd.Connection = gcn.Connection
             Cmd.CommandText = SQL
@@ -212,7 +212,7 @@ Public Class Chapter
     End Sub
     ''' <summary>
     ''' ID must be numeric, because CLng throws otherwise. If no row matches, Exist stays False and
-    ''' h and Title stay Nothing.
+    ''' ChapterNo and Title stay Nothing.
     ''' </summary>
     Sub New(ByVal ID As String)
         Dim StrSQL As String
@@ -230,7 +230,7 @@ Public Class Chapter
         Exist = True
 
         ' Appending "" turns DBNull into an empty string, which the setters then store as Nothing.
-        Me.h = dR("Chapter") & ""
+        Me.ChapterNo = dR("Chapter") & ""
         Me.Title = dR("Title") & ""
     End Sub
 

@@ -37,7 +37,7 @@ Public Class FrmChaptedit
             msg.Show("章节号必须是数字!", MsgBoxStyle.OkOnly, Me.Title, "")
             Exit Sub
         End If
-        mChapter.h = TxtChapter.Text.Trim
+        mChapter.ChapterNo = TxtChapter.Text.Trim
         mChapter.Title = TxtTitle.Text
 
         Dim err As CMyErr

@@ -158,7 +158,7 @@ Public Class ChapterAimFromTests
 
     <Fact>
     Public Sub Chapter_AddModifyDelete()
-        Dim c As New Chapter With {.h = "9", .Title = "第九章 新章"}
+        Dim c As New Chapter With {.ChapterNo = "9", .Title = "第九章 新章"}
         Assert.Equal(1, c.AddItem().AffectedNum)
         Assert.Equal(1, c.AddItem().ErrNum)
         Assert.Equal("第九章 新章", New Chapter("9").Title)
