@@ -63,10 +63,10 @@ Public Class FrmChapter
         Dim msg As New Driver.Net.ClsMessage
         msg.Parent = Me
         If msg.Show(ShowText, MsgBoxStyle.YesNo, "删除", "确定要删除吗？") = Windows.Forms.DialogResult.Yes Then
-            Dim mystage As New Chapter(ChapterID)
+            Dim mychapter As New Chapter(ChapterID)
             Dim e As CMyErr
 
-            e = mystage.DelItem
+            e = mychapter.DelItem
             ' An AffectedNum of 0 means no row was deleted, so the grid is reloaded only after a
             ' deletion that took effect.
             If e.AffectedNum = 0 Then

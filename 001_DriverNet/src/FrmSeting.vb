@@ -9,9 +9,9 @@ Public Class FrmSeting
 
         i = -1
 
-        Dim DA As New CarCatagory
+        Dim Ca As New CarCatagory
         Dim DT As DataTable
-        DT = DA.GetDataTable()
+        DT = Ca.GetDataTable()
         For Each dr As DataRow In DT.Rows
             ' The first slot already exists after ReDim(0), so the array only grows from the
             ' second row onward.
@@ -37,8 +37,8 @@ Public Class FrmSeting
 
         n = 0
         ReDim ChkListID(0)
-        Dim chDA As New Chapter
-        DT = chDA.GetSomeOneDataTable()
+        Dim Cp As New Chapter
+        DT = Cp.GetSomeOneDataTable()
         For Each dr As DataRow In DT.Rows
             If n > 0 Then ReDim Preserve ChkListID(n)
             ChkListID(n) = dr("ID")
@@ -50,11 +50,11 @@ Public Class FrmSeting
         Dim CarCatagory As New CarCatagory
         Dim CarFrom As Integer
         CarFrom = CarCatagory.GetFrom
-        Dim Tb As New QAndA(CarFrom, 0)
-        TxtFrom.Text = Tb.No
-        Dim Set_a As Setting
-        Set_a = New Setting
-        DT = Set_a.GetDataTable()
+        Dim QA As New QAndA(CarFrom, 0)
+        TxtFrom.Text = QA.No
+        Dim St As Setting
+        St = New Setting
+        DT = St.GetDataTable()
         For Each dr As DataRow In DT.Rows
             If dr("SetID") = 1 Then
                 ChkSet1.Checked = IIf(dr("SetValue") = 1, True, False)
