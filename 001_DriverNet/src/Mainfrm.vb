@@ -41,8 +41,8 @@ Public Class Mainfrm
     Private Sub Ininavigation()
         '建立树形菜单
         '取第一级
-        Dim ds As New Study
-        Dim dt As DataTable = ds.GetTopStudyDataTable
+        Dim st As New Study
+        Dim dt As DataTable = st.GetTopStudyDataTable
         For Each dr As DataRow In dt.Rows
             Dim groupItem As DevExpress.XtraNavBar.NavBarGroup = _
                     New DevExpress.XtraNavBar.NavBarGroup
@@ -54,8 +54,8 @@ Public Class Mainfrm
             AddHandler groupItem.ItemChanged, AddressOf NavItem_Changed
             NavBarControl1.Groups.Add(groupItem)
             '取二级
-            Dim du As New Study(CType(dr.Item("id"), Integer))
-            Dim dtL2 As DataTable = du.GetChildDataTable
+            Dim childStudy As New Study(CType(dr.Item("id"), Integer))
+            Dim dtL2 As DataTable = childStudy.GetChildDataTable
             For Each drL2 As DataRow In dtL2.Rows
                 Dim item As DevExpress.XtraNavBar.NavBarItem = _
                 New DevExpress.XtraNavBar.NavBarItem()
@@ -106,7 +106,7 @@ Public Class Mainfrm
         ' Tag holds the row ID that Ininavigation stored on the item.
         nID = CType(e.Link.Item.Tag, Integer)
 
-        Dim ds As New Study(nID)
+        Dim st As New Study(nID)
 
         Dim index As Integer = -1
         ' The topic ID is recorded in CountOfOpenfrm when its window opens. A repeated click only
@@ -115,7 +115,7 @@ Public Class Mainfrm
         If index >= 0 Then
             '=0 不是第一次打开
             For Each frm As Form In Me.MdiChildren
-                If frm.Tag = ds.Id Then
+                If frm.Tag = st.Id Then
                     frm.Activate()
                     Exit For
                 End If
@@ -133,7 +133,7 @@ Public Class Mainfrm
 
         ' Categories 1, 2, 3, 4, 6 and 7 are quiz or exam windows. ExamOpened is set before the
         ' window is built, so a second click is refused with a message.
-        Select Case ds.Category
+        Select Case st.Category
             Case 1, 2, 3, 4, 6, 7
                 If ExamOpened Then
                     MsgBox("模拟考试或练习出题一次只能打开一个!", MsgBoxStyle.Information, "提示")
@@ -147,21 +147,21 @@ Public Class Mainfrm
         ' The ID is added for every category that gets this far, including any category that
         ' matches no case. The modal dialogs 201 and 202 remove it again once they close.
         CountOfOpenfrm.Add(nID)
-        Select Case ds.Category
+        Select Case st.Category
             Case 0
                 ' A topic with no children opens a single-page view. Any other value opens the
                 ' multi-page view.
-                If ds.Haschilds = 0 Then '单页显示
+                If st.Haschilds = 0 Then '单页显示
                     Dim singInfoForm As New FrmSingInfo
                     singInfoForm.MdiParent = Me
-                    singInfoForm.FrmStudy = ds
-                    singInfoForm.Tag = ds.Id
+                    singInfoForm.FrmStudy = st
+                    singInfoForm.Tag = st.Id
                     singInfoForm.Show()
                 Else
                     Dim multiInfoForm As New FrmMutiInfo
                     multiInfoForm.MdiParent = Me
-                    multiInfoForm.FrmStudy = ds
-                    multiInfoForm.Tag = ds.Id
+                    multiInfoForm.FrmStudy = st
+                    multiInfoForm.Tag = st.Id
                     multiInfoForm.Show()
                 End If
 
@@ -169,7 +169,7 @@ Public Class Mainfrm
 
                 Dim frm As New FrmAnswer
                 frm.MdiParent = Me
-                frm.FrmStudy = ds
+                frm.FrmStudy = st
 
 
                 Dim Carcat As New CarCatagory
@@ -177,53 +177,53 @@ Public Class Mainfrm
                 frm.LabCaption = "随机出题练习(" & Carcat.CarCatagoryCode & "." & _
                     Carcat.CarCatagoryName & ")"
                 frm.FrmCarCatagory = Carcat
-                frm.Tag = ds.Id
+                frm.Tag = st.Id
                 frm.Show()
 
             Case 2
 
                 Dim frm As New FrmAnswer
                 frm.MdiParent = Me
-                frm.FrmStudy = ds
+                frm.FrmStudy = st
                 Dim Carcat As New CarCatagory
                 Carcat.Problem(False, False)
                 frm.LabCaption = "顺序出题练习(" & Carcat.CarCatagoryCode & "." & _
                     Carcat.CarCatagoryName & ")"
                 frm.FrmCarCatagory = Carcat
-                frm.Tag = ds.Id
+                frm.Tag = st.Id
                 frm.Show()
 
             Case 3
 
                 Dim frm As New FrmAnswer
                 frm.MdiParent = Me
-                frm.FrmStudy = ds
+                frm.FrmStudy = st
                 Dim Carcat As New CarCatagory
                 '错误
                 Carcat.Problem(True, True)
                 frm.LabCaption = "有的放矢练习(" & Carcat.CarCatagoryCode & "." & _
                     Carcat.CarCatagoryName & ")"
                 frm.FrmCarCatagory = Carcat
-                frm.Tag = ds.Id
+                frm.Tag = st.Id
                 frm.Show()
 
             Case 4
 
                 Dim frm As New FrmBeforExam
                 frm.MdiParent = Me
-                frm.FrmStudy = ds
+                frm.FrmStudy = st
                 Dim Carcat As New CarCatagory
                 Carcat.BeforeExam()
                 frm.LabCaption = "模拟考试(" & Carcat.CarCatagoryCode & "." & _
                     Carcat.CarCatagoryName & ")"
                 frm.FrmCarCatagory = Carcat
-                frm.Tag = ds.Id
+                frm.Tag = st.Id
                 frm.Show()
 
             Case 5
                 Dim frm As New FrmManage
                 frm.MdiParent = Me
-                frm.Tag = ds.Id
+                frm.Tag = st.Id
                 frm.Show()
 
             Case 6
@@ -232,7 +232,7 @@ Public Class Mainfrm
                 ' same way.
                 Dim frm As New FrmAnswer
                 frm.MdiParent = Me
-                frm.FrmStudy = ds
+                frm.FrmStudy = st
                 '出题模式 不使用首页
 
                 frm.AutoTurnPage = True
@@ -241,13 +241,13 @@ Public Class Mainfrm
                 frm.LabCaption = "随机浏览模式(" & Carcat.CarCatagoryCode & "." & _
                     Carcat.CarCatagoryName & ")"
                 frm.FrmCarCatagory = Carcat
-                frm.Tag = ds.Id
+                frm.Tag = st.Id
                 frm.Show()
 
             Case 7
                 Dim frm As New FrmAnswer
                 frm.MdiParent = Me
-                frm.FrmStudy = ds
+                frm.FrmStudy = st
                 '出题模式 不使用首页
                 frm.AutoTurnPage = True
                 Dim Carcat As New CarCatagory
@@ -255,22 +255,22 @@ Public Class Mainfrm
                 frm.LabCaption = "顺序浏览模式(" & Carcat.CarCatagoryCode & "." & _
                     Carcat.CarCatagoryName & ")"
                 frm.FrmCarCatagory = Carcat
-                frm.Tag = ds.Id
+                frm.Tag = st.Id
                 frm.Show()
 
             Case 8
                 Dim findForm As FrmFind
                 findForm = New FrmFind
                 findForm.MdiParent = Me
-                findForm.FrmStudy = ds
-                findForm.Tag = ds.Id
+                findForm.FrmStudy = st
+                findForm.Tag = st.Id
                 findForm.Show()
 
             Case 100, 101
                 Dim frm As New FrmRMVB
                 frm.MdiParent = Me
-                frm.FrmStudy = ds
-                frm.Tag = ds.Id
+                frm.FrmStudy = st
+                frm.Tag = st.Id
                 frm.Show()
 
             ' 201 and 202 are modal dialogs, so no Tag is set and no MDI child is created.
